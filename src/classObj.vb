@@ -117,7 +117,7 @@ Err:    Return False
     '写入注册表
     Public Shared Sub WriteIntoRegistry(ByVal TempCode As String)
         Dim setting As RegistryKey
-        setting = Registry.CurrentUser.OpenSubKey("Software\SelneRo2010\RegCode", True)
+        setting = Registry.CurrentUser.OpenSubKey("Software\TelneNix\RegCode", True)
         setting.SetValue("aClockPro15", TempCode)
         Registry.CurrentUser.Close()
     End Sub

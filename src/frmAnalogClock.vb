@@ -1,5 +1,5 @@
 Public Class frmAnalogClock
-    Dim dPath As String = AppPath & "\data25\"
+    Dim dPath As String = AppPath & "/data25/"
     Dim gHour As Bitmap = New Bitmap(dPath & "clockanaloghrs.jpg")
     Dim gMin As Bitmap = New Bitmap(dPath & "clockanalogmin.jpg")
     Dim gSec As Bitmap = New Bitmap(dPath & "clockanalogsec.jpg")

@@ -20,9 +20,9 @@ Public Class frmCountdown
 
         Dim appPicCountdown As String = AppPath
         If OSMajorVersion < 5 Then
-            appPicCountdown &= "\data25\countdown\bg98Countdown.jpg"
+            appPicCountdown &= "/data25/countdown/bg98Countdown.jpg"
         Else
-            appPicCountdown &= "\data25\countdown\bgCountdown.bmp"
+            appPicCountdown &= "/data25/countdown/bgCountdown.bmp"
         End If
         FileExists(appPicCountdown)
         Me.BackgroundImage = Image.FromFile(appPicCountdown)
@@ -57,8 +57,8 @@ Public Class frmCountdown
         picTxtPause.Location = New Point(234, 120)
         picBtnReset.Location = New Point(21, 81)
 
-        Dim AppPic25 As String = AppPath & "\data25\"
-        Dim AppPicCountdown As String = AppPath & "\data25\countdown\"
+        Dim AppPic25 As String = AppPath & "/data25/"
+        Dim AppPicCountdown As String = AppPath & "/data25/countdown/"
         ' Each Tag holds three images: index 0 is normal, 1 is hover and 2 is pressed. The mouse
         ' handlers rely on this order.
         picBtnSetTimer.Tag = New String() {AppPicCountdown & "btnSetTimer.jpg", AppPicCountdown & "btnSetTimerHover.jpg", AppPicCountdown & "btnSetTimerDown.jpg"}

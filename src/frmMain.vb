@@ -36,11 +36,11 @@ Public Class frmMain
         f = AppPath
 
         If OSMajorVersion < 5 Then 'below win2k
-            f &= "\data25\bg98.jpg"
+            f &= "/data25/bg98.jpg"
             FileExists(f)
             BackgroundImage = Image.FromFile(f)
         Else 'win2k and up
-            f &= "\data25\bg.bmp"
+            f &= "/data25/bg.bmp"
             FileExists(f)
             BackgroundImage = Image.FromFile(f)
         End If
@@ -98,7 +98,7 @@ Public Class frmMain
 
         'alarm
         'show notifyicon
-        ShowIcon()
+        modMain.ShowIcon()
         'show up frmReminder for past alarm
         For byte1 = 0 To Alarm.Max
             ' Only alarms with both date and time set are checked. An alarm due in the current
@@ -153,7 +153,7 @@ Public Class frmMain
         picTxtHrs10.Location = New Point(124, 58)
 
         'set tag
-        p = AppPath & "\data25\"
+        p = AppPath & "/data25/"
         picBtnSettings.Tag = New String() {p & "btnsettings.jpg", p & "btnsettingshover.jpg", p & "btnsettingsdown.jpg"}
         picBtnWorldClock.Tag = New String() {p & "btnworldtime.jpg", p & "btnworldtimehover.jpg", p & "btnworldtimedown.jpg"}
         picBtnCountdown.Tag = New String() {p & "btncountdown.jpg", p & "btncountdownhover.jpg", p & "btncountdowndown.jpg"}
@@ -346,7 +346,8 @@ Public Class frmMain
             bStartupHidden = False
         Else
             f2 = fMainShadow
-            If f2.WindowState = FormWindowState.Minimized Then
+            ' Mono reports a hidden (tray) window as Normal, so a hidden one counts as minimized.
+            If f2.WindowState = FormWindowState.Minimized OrElse Not f2.Visible Then
                 f2.ShowInTaskbar = True
                 f2.Visible = True
                 f2.WindowState = FormWindowState.Normal
@@ -538,7 +539,7 @@ Public Class frmMain
     Private Sub ShowReminder(ByVal index As Byte, ByVal Prompt As String, ByVal HeaderColor As Color)
         ' Only recurrent alarms stay armed after a reminder.
         If Not Alarm.bRecurrent(index) Then Alarm.bSetTime(index) = False
-        ShowIcon()
+        modMain.ShowIcon()
         ' Past and missed alarms only show a pop-up. They do not start the sound or bring the
         ' clock forward.
         If Prompt <> "(Past)" AndAlso Prompt <> "(Missed)" Then

@@ -211,6 +211,8 @@ Public Class frmSettings
             Case 11
                 SeverIP = ("64.236.96.53") 'nist1.aol-va.truetime.com
         End Select
+        ' A "TimeServer" value under the settings key points the sync at a server of the user's choosing.
+        SeverIP = CStr(Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro").GetValue("TimeServer", SeverIP))
 
     End Sub
 

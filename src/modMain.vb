@@ -186,8 +186,11 @@ Module modMain
 		AppEnd()
 	End Sub
 	Public Sub Destroy(ByVal pb As PictureBox)
-		' The PictureBox must have an image set.
-		pb.Image.Dispose()
+		' The PictureBox must have an image set. It is detached before it is disposed, so no
+		' layout measures a disposed image.
+		Dim img As Image = pb.Image
+		pb.Image = Nothing
+		img.Dispose()
 	End Sub
 	Public Sub ShowIcon()
 		' The old icon is disposed before a new one replaces it.
@@ -219,60 +222,60 @@ Module modMain
 	Public Sub SelectFont(ByVal int As Byte)
 		Select Case int
 			Case 0
-				DigitNums = New String() {AppPath & "\data25\Sdigit0.jpg", _
-				 AppPath & "\data25\Sdigit1.jpg", _
-				 AppPath & "\data25\Sdigit2.jpg", _
-				 AppPath & "\data25\Sdigit3.jpg", _
-				 AppPath & "\data25\Sdigit4.jpg", _
-				 AppPath & "\data25\Sdigit5.jpg", _
-				 AppPath & "\data25\Sdigit6.jpg", _
-				 AppPath & "\data25\Sdigit7.jpg", _
-				 AppPath & "\data25\Sdigit8.jpg", _
-				 AppPath & "\data25\Sdigit9.jpg"}
+				DigitNums = New String() {AppPath & "/data25/Sdigit0.jpg", _
+				 AppPath & "/data25/Sdigit1.jpg", _
+				 AppPath & "/data25/Sdigit2.jpg", _
+				 AppPath & "/data25/Sdigit3.jpg", _
+				 AppPath & "/data25/Sdigit4.jpg", _
+				 AppPath & "/data25/Sdigit5.jpg", _
+				 AppPath & "/data25/Sdigit6.jpg", _
+				 AppPath & "/data25/Sdigit7.jpg", _
+				 AppPath & "/data25/Sdigit8.jpg", _
+				 AppPath & "/data25/Sdigit9.jpg"}
 			Case 1
-				DigitNums = New String() {AppPath & "\data25\Adigit0.jpg", _
-				 AppPath & "\data25\Adigit1.jpg", _
-				 AppPath & "\data25\Adigit2.jpg", _
-				 AppPath & "\data25\Adigit3.jpg", _
-				 AppPath & "\data25\Adigit4.jpg", _
-				 AppPath & "\data25\Adigit5.jpg", _
-				 AppPath & "\data25\Adigit6.jpg", _
-				 AppPath & "\data25\Adigit7.jpg", _
-				 AppPath & "\data25\Adigit8.jpg", _
-				 AppPath & "\data25\Adigit9.jpg"}
+				DigitNums = New String() {AppPath & "/data25/Adigit0.jpg", _
+				 AppPath & "/data25/Adigit1.jpg", _
+				 AppPath & "/data25/Adigit2.jpg", _
+				 AppPath & "/data25/Adigit3.jpg", _
+				 AppPath & "/data25/Adigit4.jpg", _
+				 AppPath & "/data25/Adigit5.jpg", _
+				 AppPath & "/data25/Adigit6.jpg", _
+				 AppPath & "/data25/Adigit7.jpg", _
+				 AppPath & "/data25/Adigit8.jpg", _
+				 AppPath & "/data25/Adigit9.jpg"}
 			Case 2
-				DigitNums = New String() {AppPath & "\data25\Bdigit0.jpg", _
-				 AppPath & "\data25\Bdigit1.jpg", _
-				 AppPath & "\data25\Bdigit2.jpg", _
-				 AppPath & "\data25\Bdigit3.jpg", _
-				 AppPath & "\data25\Bdigit4.jpg", _
-				 AppPath & "\data25\Bdigit5.jpg", _
-				 AppPath & "\data25\Bdigit6.jpg", _
-				 AppPath & "\data25\Bdigit7.jpg", _
-				 AppPath & "\data25\Bdigit8.jpg", _
-				 AppPath & "\data25\Bdigit9.jpg"}
+				DigitNums = New String() {AppPath & "/data25/Bdigit0.jpg", _
+				 AppPath & "/data25/Bdigit1.jpg", _
+				 AppPath & "/data25/Bdigit2.jpg", _
+				 AppPath & "/data25/Bdigit3.jpg", _
+				 AppPath & "/data25/Bdigit4.jpg", _
+				 AppPath & "/data25/Bdigit5.jpg", _
+				 AppPath & "/data25/Bdigit6.jpg", _
+				 AppPath & "/data25/Bdigit7.jpg", _
+				 AppPath & "/data25/Bdigit8.jpg", _
+				 AppPath & "/data25/Bdigit9.jpg"}
 			Case 3
-				DigitNums = New String() {AppPath & "\data25\Cdigit0.jpg", _
-				 AppPath & "\data25\Cdigit1.jpg", _
-				 AppPath & "\data25\Cdigit2.jpg", _
-				 AppPath & "\data25\Cdigit3.jpg", _
-				 AppPath & "\data25\Cdigit4.jpg", _
-				 AppPath & "\data25\Cdigit5.jpg", _
-				 AppPath & "\data25\Cdigit6.jpg", _
-				 AppPath & "\data25\Cdigit7.jpg", _
-				 AppPath & "\data25\Cdigit8.jpg", _
-				 AppPath & "\data25\Cdigit9.jpg"}
+				DigitNums = New String() {AppPath & "/data25/Cdigit0.jpg", _
+				 AppPath & "/data25/Cdigit1.jpg", _
+				 AppPath & "/data25/Cdigit2.jpg", _
+				 AppPath & "/data25/Cdigit3.jpg", _
+				 AppPath & "/data25/Cdigit4.jpg", _
+				 AppPath & "/data25/Cdigit5.jpg", _
+				 AppPath & "/data25/Cdigit6.jpg", _
+				 AppPath & "/data25/Cdigit7.jpg", _
+				 AppPath & "/data25/Cdigit8.jpg", _
+				 AppPath & "/data25/Cdigit9.jpg"}
 			Case 4
-				DigitNums = New String() {AppPath & "\data25\Ddigit0.jpg", _
-				 AppPath & "\data25\Ddigit1.jpg", _
-				 AppPath & "\data25\Ddigit2.jpg", _
-				 AppPath & "\data25\Ddigit3.jpg", _
-				 AppPath & "\data25\Ddigit4.jpg", _
-				 AppPath & "\data25\Ddigit5.jpg", _
-				 AppPath & "\data25\Ddigit6.jpg", _
-				 AppPath & "\data25\Ddigit7.jpg", _
-				 AppPath & "\data25\Ddigit8.jpg", _
-				 AppPath & "\data25\Ddigit9.jpg"}
+				DigitNums = New String() {AppPath & "/data25/Ddigit0.jpg", _
+				 AppPath & "/data25/Ddigit1.jpg", _
+				 AppPath & "/data25/Ddigit2.jpg", _
+				 AppPath & "/data25/Ddigit3.jpg", _
+				 AppPath & "/data25/Ddigit4.jpg", _
+				 AppPath & "/data25/Ddigit5.jpg", _
+				 AppPath & "/data25/Ddigit6.jpg", _
+				 AppPath & "/data25/Ddigit7.jpg", _
+				 AppPath & "/data25/Ddigit8.jpg", _
+				 AppPath & "/data25/Ddigit9.jpg"}
 		End Select
 	End Sub
 	Public Sub AppEnd()
@@ -286,7 +289,7 @@ Module modMain
 		Dim rk As RegistryKey
 		Dim rk2 As RegistryKey
 		' Both keys must already exist; OpenSubKey opens but never creates them.
-		rk = Registry.CurrentUser.OpenSubKey("Software\SelneRo2010\aClockPro", True)
+		rk = Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro", True)
 		rk.SetValue("AppPath", AppPath)
 		' Integers are stored as DWORD; Byte, Short, Boolean and Date values are stored as their
 		' text, such as "True".
@@ -312,7 +315,7 @@ Module modMain
 			rk.SetValue("WorldClockDST" & i, WC.bDST(i))
 		Next
 		rk = Nothing
-		rk2 = Registry.CurrentUser.OpenSubKey("Software\SelneRo2010\aClockPro\Alarm", True)
+		rk2 = Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro\Alarm", True)
 		rk2.SetValue("AlarmMax", Alarm.Max)
 		For i = 0 To 29
 			rk2.SetValue("AlarmSetTime" & i, Alarm.bSetTime(i))

@@ -1,0 +1,97 @@
+Imports Microsoft.Win32
+
+''' <summary>
+''' The test program's own start, for the tests that need a new process of the clock: given a
+''' scenario, it starts the clock in the HOME and MONO_REGISTRY_PATH that the test gives it and
+''' prints what the clock then holds.
+''' </summary>
+Module Probe
+    Sub Main(ByVal args() As String)
+        Select Case args(0)
+            Case "missed"
+                With Registry.CurrentUser.CreateSubKey("Software\TelneNix\aClockPro\Alarm")
+                    .SetValue("AlarmSetTime0", True)
+                    .SetValue("AlarmSetDate0", True)
+                    .SetValue("AlarmDate0", Now.Date.AddDays(-1))
+                    .SetValue("AlarmTime0", "07:30")
+                    .SetValue("AlarmReminder0", "call home")
+                End With
+            Case "expired"
+                Registry.LocalMachine.CreateSubKey("Software\CommonATRShare").SetValue("ATR100", New RegClass().xEncrypt(Now.AddDays(-25).ToString))
+        End Select
+        UI.Start()
+        Console.WriteLine("loaded")
+        If args(0) = "change" Then
+            Change()
+            Run(Sub() fMain.Close())
+        Else
+            ' One tick of TimerMain, which plays the alarm sound while an alarm is sounding.
+            Threading.Thread.Sleep(1500)
+            Console.WriteLine(Run(AddressOf Report))
+        End If
+        Environment.Exit(0)
+    End Sub
+
+    Private Sub Change()
+        Run(Sub()
+                SelFont = 2
+                bSwitch24 = True
+                bKeepTop = True
+                Alarm.aTime(0) = #1/1/2000 7:05:40 PM#
+                Alarm.aDate(0) = #3/4/2027#
+                Alarm.bSetTime(0) = True
+                Alarm.bSetDate(0) = True
+                Alarm.Reminder(0) = "dentist"
+                Alarm.bRecurrent(1) = True
+                Alarm.RecurrentType(1) = Re.Monthly
+                Alarm.RecurrentDay(1) = 15
+                Countdown.Hour = "01" : Countdown.Min = "30" : Countdown.Sec = "05"
+                Countdown.Reminder = "tea"
+                Fire(fMain, "picBtnWorldClock_Click")
+            End Sub)
+        Post(Sub() Fire(fWorldTime, "btnselect_Click"))
+        Dim f As frmWorldTimeSettings = WaitFor(Of frmWorldTimeSettings)()
+        Run(Sub()
+                f.cboClock.SelectedIndex = 2
+                f.lstCountry.SelectedItem = "india"
+                f.lstCity.SelectedIndex = 1
+                f.ckbDST.Checked = False
+                f.btnOK.PerformClick()
+            End Sub)
+    End Sub
+
+    Private Function Report() As String
+        Dim lines As New List(Of String) From {
+            "SelFont=" & SelFont, "Switch24=" & bSwitch24, "KeepTop=" & bKeepTop,
+            "ShowInTray=" & bShowInTray, "ClickSound=" & bClickSound, "Wav=" & SelWavFile,
+            "Countdown=" & Countdown.Hour & "." & Countdown.Min & "." & Countdown.Sec & "|" & Countdown.Reminder,
+            "World0=" & WC.Data(0) & "|" & WC.Country(0) & "|" & WC.City(0) & "|" & WC.bDST(0),
+            "World2=" & WC.Data(2) & "|" & WC.CountryFile(2) & "|" & WC.City(2) & "|" & WC.bDST(2),
+            "AlarmMode=" & AlarmMode.ToString}
+        For i As Integer = 0 To 1
+            lines.Add("Alarm" & i & "=" & Alarm.aTime(i).ToString("HH:mm") & "|" & Alarm.aDate(i).ToString("yyyy-MM-dd") & "|" &
+                Alarm.bSetTime(i) & "|" & Alarm.bSetDate(i) & "|" & Alarm.bRecurrent(i) & "|" & Alarm.RecurrentType(i).ToString & "|" &
+                Alarm.RecurrentDay(i) & "|" & Alarm.Reminder(i))
+        Next
+        For Each r As frmReminder In Application.OpenForms.OfType(Of frmReminder)()
+            lines.Add("Reminder=" & r.lblHeader.Text & "|" & r.lblTime.Text & "|" & r.txtReminder.Text.Replace(vbNewLine, " "))
+        Next
+        Return String.Join(vbLf, lines)
+    End Function
+
+    ''' <summary>Runs this program with a scenario in a registry of its own; returns stdout, then stderr.</summary>
+    Function Child(ByVal scenario As String, Optional ByVal home As String = Nothing) As String
+        If home Is Nothing Then home = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim info As New Diagnostics.ProcessStartInfo("mono", "aClock.Tests.exe " & scenario) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
+            .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        info.EnvironmentVariables("HOME") = home
+        info.EnvironmentVariables("MONO_REGISTRY_PATH") = home & "/machine"
+        Using p As Diagnostics.Process = Diagnostics.Process.Start(info)
+            Dim err As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
+            Dim out As String = p.StandardOutput.ReadToEnd()
+            Assert.True(p.WaitForExit(60000), scenario & " did not end")
+            Return out & vbLf & "stderr:" & vbLf & err.Result
+        End Using
+    End Function
+End Module
