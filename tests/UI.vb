@@ -16,7 +16,8 @@ Module UI
         Dim loaded As New ManualResetEvent(False)
         ' The forms are created on this thread, as modMain's fields are first read here; a Load
         ' handler added after the program's own runs when Load has finished. A timer of this
-        ' thread runs the tests' calls, in modal loops too.
+        ' thread runs the tests' calls, in modal loops too (Control.Invoke from another thread stalls
+        ' Mono when the form recreates its handle).
         Dim t As New Thread(Sub()
                                 AddHandler fMain.Load, Sub() loaded.Set()
                                 Dim pump As New Windows.Forms.Timer With {.Interval = 20}
@@ -27,6 +28,8 @@ Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
+        ' Closes the program as a user does, before the process ends and finalizes its forms.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not fMain.IsDisposed Then Run(Sub() fMain.Close())
         Do Until loaded.WaitOne(50)
             Dim about As frmAbout = OpenForm(Of frmAbout)()
             If about IsNot Nothing Then
@@ -40,8 +43,10 @@ Module UI
 
     Private Sub Drain(ByVal sender As Object, ByVal e As EventArgs)
         Dim a As Action = Nothing
+        ' Each call is queued on this thread, so one that opens a modal window leaves the timer
+        ' free to run the next calls in that window's loop.
         Do While Calls.TryDequeue(a)
-            a()
+            fMain.BeginInvoke(a)
         Loop
     End Sub
 
