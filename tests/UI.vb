@@ -20,6 +20,8 @@ Module UI
         ' Mono when the form recreates its handle).
         Dim t As New Thread(Sub()
                                 AddHandler fMain.Load, Sub() loaded.Set()
+                                Target = New Control()
+                                Target.CreateControl()
                                 Dim pump As New Windows.Forms.Timer With {.Interval = 20}
                                 AddHandler pump.Tick, AddressOf Drain
                                 pump.Start()
@@ -39,6 +41,8 @@ Module UI
         Loop
     End Sub
 
+    ''' <summary>A window of the UI thread that, unlike the forms, keeps its handle.</summary>
+    Private Target As Control
     Private ReadOnly Calls As New Collections.Concurrent.ConcurrentQueue(Of Action)
 
     Private Sub Drain(ByVal sender As Object, ByVal e As EventArgs)
@@ -46,7 +50,7 @@ Module UI
         ' Each call is queued on this thread, so one that opens a modal window leaves the timer
         ' free to run the next calls in that window's loop.
         Do While Calls.TryDequeue(a)
-            fMain.BeginInvoke(a)
+            Target.BeginInvoke(a)
         Loop
     End Sub
 

@@ -1,0 +1,106 @@
+Imports Microsoft.Win32
+
+''' <summary>The settings dialog and its time sync.</summary>
+Public Class SettingsTests
+    Public Sub New()
+        UI.Start()
+    End Sub
+
+    Private Function OpenSettings() As frmSettings
+        Post(Sub() Fire(fMain, "picBtnSettings_Click"))
+        Return WaitFor(Of frmSettings)()
+    End Function
+
+    Private Function RunValue() As Object
+        Return Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run").GetValue("aClockPro")
+    End Function
+
+    <Fact>
+    Public Sub OkAppliesEveryChoiceAndCancelKeepsThem()
+        Run(Sub()
+                SelFont = 0 : bKeepTop = False : bClickSound = True : bShowInTray = True : bStartup = False
+                SelWavFile = "Sound01.wav"
+            End Sub)
+        Dim s As frmSettings = OpenSettings()
+        Dim sounds() As String = Run(Function() s.cboAlarm.Items.Cast(Of Object)().Select(Function(o) CStr(o)).ToArray())
+        Assert.Equal("No Sound", sounds(0))
+        Assert.Equal({"Sound01", "Sound02"}, sounds.Skip(1).OrderBy(Function(n) n))
+        Assert.True(Run(Function() s.radioFont0.Checked AndAlso s.radioSystem.Checked AndAlso s.ckbClickSound.Checked AndAlso s.cboAlarm.Text = "Sound01"))
+        Dim sound As String = Stderr(Sub()
+                                         s.ckbKeepTop.Checked = True
+                                         s.ckbClickSound.Checked = False
+                                         s.ckbStartup.Checked = True
+                                         s.radioBoth.Checked = True
+                                         s.radioFont3.Checked = True
+                                         s.cboAlarm.SelectedItem = "Sound02"
+                                         s.btnAlarmTest.PerformClick()
+                                     End Sub)
+        Assert.Contains("/wav/Sound02.wav", sound)
+        Run(Sub() s.btnclose.PerformClick())
+        Assert.True(bKeepTop AndAlso Not bClickSound AndAlso Not bShowInTray AndAlso bStartup)
+        Assert.Equal(3, SelFont)
+        Assert.EndsWith("/data25/Cdigit0.jpg", DigitNums(0))
+        Assert.Equal("Sound02.wav", SelWavFile)
+        Assert.True(Run(Function() fMainShadow.TopMost AndAlso fMain.picBtnSettings.Enabled))
+        Assert.Equal("""" & AppPath & "\aclockpro.exe"" -m", RunValue())
+
+        s = OpenSettings()
+        Run(Sub()
+                s.radioFont1.Checked = True
+                s.ckbStartup.Checked = False
+                s.btnCancel.PerformClick()
+            End Sub)
+        Assert.Equal(3, SelFont)
+        Assert.True(bStartup)
+
+        s = OpenSettings()
+        Run(Sub()
+                s.ckbStartup.Checked = False
+                s.radioFont0.Checked = True
+                s.radioSystem.Checked = True
+                s.ckbKeepTop.Checked = False
+                s.ckbClickSound.Checked = True
+                s.cboAlarm.SelectedIndex = 0
+                s.btnclose.PerformClick()
+            End Sub)
+        Assert.Equal("", RunValue())
+        Assert.Equal("No Sound", SelWavFile)
+        Assert.True(bShowInTray AndAlso bClickSound AndAlso Not bKeepTop)
+        Assert.EndsWith("/data25/Sdigit0.jpg", DigitNums(0))
+        Run(Sub() SelWavFile = "Sound01.wav")
+    End Sub
+
+    <Fact>
+    Public Sub SyncWithTheServerOfTheSettingSetsTheClockOrSaysConnectionFailure()
+        Dim server As New Threading.Thread(Sub() Daytime.Main(New String() {})) With {.IsBackground = True}
+        server.Start()
+        Dim key As RegistryKey = Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro", True)
+        key.SetValue("TimeServer", "127.0.0.1")
+        Try
+            Dim s As frmSettings = OpenSettings()
+            Dim clock As String = Stderr(Sub()
+                                             s.btnSync.PerformClick()
+                                             Fire(s, "TimerSync_Tick")
+                                         End Sub)
+            Dim status As String = Run(Function() s.txtStatus.Text)
+            Assert.Contains("OK", status)
+            Assert.Contains("successfully synchronized", status)
+            Dim setTo As Text.RegularExpressions.Match = Text.RegularExpressions.Regex.Match(clock, "time set to (\d\d:\d\d:\d\d)")
+            Assert.True(setTo.Success, clock)
+            Assert.InRange((Date.Parse(setTo.Groups(1).Value) - Now).Duration.TotalSeconds, 0, 5)
+
+            ' Nothing listens on this loopback address; choosing a server reads the setting again.
+            key.SetValue("TimeServer", "127.0.0.2")
+            Run(Sub() s.cboServer.SelectedIndex = 1)
+            Post(Sub()
+                     s.btnSync.PerformClick()
+                     Fire(s, "TimerSync_Tick")
+                 End Sub)
+            Assert.Equal("Connection Error", Answer())
+            Assert.Equal("Connection Failure", Run(Function() s.txtStatus.Text))
+            Run(Sub() s.btnCancel.PerformClick())
+        Finally
+            key.DeleteValue("TimeServer")
+        End Try
+    End Sub
+End Class
