@@ -30,8 +30,12 @@ Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
-        ' Closes the program as a user does, before the process ends and finalizes its forms.
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() If Not fMain.IsDisposed Then Run(Sub() fMain.Close())
+        ' Closes the program as a user does before the process ends; Mono would then finalize
+        ' the closed dialogs, whose fonts may be finalized first, so the process ends at once.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                             If Not fMain.IsDisposed Then Run(Sub() fMain.Close())
+                                                             ExitNow(Environment.ExitCode)
+                                                         End Sub
         Do Until loaded.WaitOne(50)
             Dim about As frmAbout = OpenForm(Of frmAbout)()
             If about IsNot Nothing Then
@@ -134,6 +138,7 @@ Module UI
         m.Invoke(target, New Object() {sender, e})
     End Sub
 
+    Private Declare Sub ExitNow Lib "libc" Alias "_exit" (ByVal status As Integer)
     Private Declare Function dup Lib "libc" (ByVal fd As Integer) As Integer
     Private Declare Function dup2 Lib "libc" (ByVal fd As Integer, ByVal fd2 As Integer) As Integer
     Private Declare Function close Lib "libc" (ByVal fd As Integer) As Integer
