@@ -23,7 +23,9 @@ Module Probe
         Console.WriteLine("loaded")
         If args(0) = "change" Then
             Change()
+            ' Closing ends the program, which then writes its registry as it ends.
             Run(Sub() fMain.Close())
+            Return
         Else
             ' One tick of TimerMain, which plays the alarm sound while an alarm is sounding.
             Threading.Thread.Sleep(1500)

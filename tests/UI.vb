@@ -30,12 +30,6 @@ Module UI
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
-        ' Closes the program as a user does before the process ends; Mono would then finalize
-        ' the closed dialogs, whose fonts may be finalized first, so the process ends at once.
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
-                                                             If Not fMain.IsDisposed Then Run(Sub() fMain.Close())
-                                                             ExitNow(Environment.ExitCode)
-                                                         End Sub
         Do Until loaded.WaitOne(50)
             Dim about As frmAbout = OpenForm(Of frmAbout)()
             If about IsNot Nothing Then
@@ -43,6 +37,13 @@ Module UI
                 Run(Sub() about.btnOK.PerformClick())
             End If
         Loop
+        ' A process that ends with the program still open closes it as a user does, then ends at
+        ' once: Mono would finalize the forms of the live UI thread, some after their fonts.
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                             If fMain.IsDisposed Then Return
+                                                             Run(Sub() fMain.Close())
+                                                             ExitNow(Environment.ExitCode)
+                                                         End Sub
     End Sub
 
     ''' <summary>A window of the UI thread that, unlike the forms, keeps its handle.</summary>
