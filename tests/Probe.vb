@@ -81,9 +81,14 @@ Module Probe
         Return String.Join(vbLf, lines)
     End Function
 
+    ''' <summary>A new, empty folder for a child's HOME and registry.</summary>
+    Function NewHome() As String
+        Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+    End Function
+
     ''' <summary>Runs this program with a scenario in a registry of its own; returns stdout, then stderr.</summary>
     Function Child(ByVal scenario As String, Optional ByVal home As String = Nothing) As String
-        If home Is Nothing Then home = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        If home Is Nothing Then home = NewHome()
         Dim info As New Diagnostics.ProcessStartInfo("mono", "aClock.Tests.exe " & scenario) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
             .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}

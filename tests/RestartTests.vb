@@ -12,7 +12,7 @@ Public Class RestartTests
 
     <Fact>
     Public Sub SettingsAlarmsCountdownAndWorldClockComeBackAfterClosing()
-        Dim home As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim home As String = NewHome()
         Child("change", home)
         Dim report As String = Child("report", home)
         For Each line As String In {"SelFont=2", "Switch24=True", "KeepTop=True", "Countdown=01.30.05|tea",
