@@ -57,17 +57,17 @@ Public Class frmAbout
 
     Private Sub supportemail_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles supportemail.LinkClicked
         ' The build version goes into the mail subject.
-        System.Diagnostics.Process.Start _
+        OpenLink _
             ("mailto:support@clockworx.example?subject=About aClock.Pro - " _
              + "Build Version " + Application.ProductVersion.ToString())
     End Sub
 
     Private Sub lnkURL_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkURL.LinkClicked
-        System.Diagnostics.Process.Start("http://www.clockworx.example")
+        OpenLink("http://www.clockworx.example")
     End Sub
 
     Private Sub btnBuy_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnBuy.Click
-        System.Diagnostics.Process.Start("http://www.clockworx.example/purchase.htm")
+        OpenLink("http://www.clockworx.example/purchase.htm")
     End Sub
 
     Private Sub btnEnterReg_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnEnterReg.Click
@@ -76,6 +76,15 @@ Public Class frmAbout
     End Sub
 
     Private Sub LinkReadMe_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkReadme.LinkClicked
-        System.Diagnostics.Process.Start(AppPath & "\html\index.htm")
+        OpenLink(AppPath & "/html/index.htm")
+    End Sub
+
+    ' Mono 6.6 and later on Linux no longer hand a URL or document to xdg-open (mono/mono#19836).
+    Private Sub OpenLink(ByVal Target As String)
+        If Environment.OSVersion.Platform = PlatformID.Unix Then
+            System.Diagnostics.Process.Start("xdg-open", """" & Target & """")
+        Else
+            System.Diagnostics.Process.Start(Target)
+        End If
     End Sub
 End Class

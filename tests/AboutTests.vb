@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>The about box, the registration dialog and the trial.</summary>
 Public Class AboutTests
     Public Sub New()
@@ -25,6 +23,30 @@ Public Class AboutTests
         Finally
             Run(Sub() REG.CreationTime = stored)
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub TheLinksReachTheDesktopOpenerWithTheirTargets()
+        Dim log As String = Path.Combine(Environment.GetEnvironmentVariable("HOME"), "xdg-open.log")
+        File.Delete(log)
+        Dim a As frmAbout = OpenAbout()
+        Run(Sub()
+                Fire(a, "supportemail_LinkClicked")
+                Fire(a, "lnkURL_LinkClicked_1")
+                Fire(a, "btnBuy_Click")
+                Fire(a, "LinkReadMe_LinkClicked")
+                a.btnOK.PerformClick()
+            End Sub)
+        Dim lines As String() = {}
+        For i As Integer = 1 To 100
+            If File.Exists(log) Then lines = File.ReadAllLines(log)
+            If lines.Length = 4 Then Exit For
+            Thread.Sleep(50)
+        Next
+        ' Each opener runs on its own, so the lines come in any order.
+        Dim targets As String() = {"mailto:support@clockworx.example?subject=About aClock.Pro - Build Version " & Application.ProductVersion,
+            "http://www.clockworx.example", "http://www.clockworx.example/purchase.htm", Path.Combine(AppPath, "html", "index.htm")}
+        Assert.Equal(targets.OrderBy(Function(t) t), lines.OrderBy(Function(t) t))
     End Sub
 
     <Fact>

@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>
 ''' The test program's own start, for the tests that need a new process of the clock: given a
 ''' scenario, it starts the clock in the HOME and MONO_REGISTRY_PATH that the test gives it and

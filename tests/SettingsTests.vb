@@ -1,5 +1,3 @@
-Imports Microsoft.Win32
-
 ''' <summary>The settings dialog and its time sync.</summary>
 Public Class SettingsTests
     Public Sub New()

@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 ''' <summary>
 ''' Starts the program as modMain.Main does, on one UI thread, and lets the tests act on its forms
 ''' there: Mono's WinForms wants every form touched from the thread that created it.
