@@ -12,14 +12,22 @@ Public Class frmCountdownSettings
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        Countdown.Hour = nudHour.Value.ToString("0#")
-        Countdown.Min = nudMin.Value.ToString("0#")
-        Countdown.Sec = nudSec.Value.ToString("0#")
+        Countdown.Hour = TypedValue(nudHour).ToString("0#")
+        Countdown.Min = TypedValue(nudMin).ToString("0#")
+        Countdown.Sec = TypedValue(nudSec).ToString("0#")
         Countdown.Reminder = txtReminder.Text
         fCountdown.ShowTimer(Countdown.Hour, Countdown.Min, Countdown.Sec)
         SaveSettings()
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' What the field shows, kept within its range as its Value would be. Mono's NumericUpDown
+    ''' leaves the first typed edit out of Value.
+    ''' </summary>
+    Private Function TypedValue(ByVal nud As NumericUpDown) As Decimal
+        Return Math.Max(nud.Minimum, Math.Min(nud.Maximum, CDec(Val(nud.Text))))
+    End Function
 
     Private Sub btnCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         Me.Close()

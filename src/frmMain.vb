@@ -115,6 +115,12 @@ Public Class frmMain
         Next
 
     End Sub
+
+    Private Sub frmMain_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' Mono shows a form minimized in Load as a normal window and takes a new state only once
+        ' Shown has run, so a "-m" start minimizes it again then; on Windows it is minimized already.
+        If bStartupHidden Then BeginInvoke(New MethodInvoker(Sub() WindowState = FormWindowState.Minimized))
+    End Sub
 #End Region
 
 #Region " SetInitial / Read/Save Registry "
@@ -340,9 +346,10 @@ Public Class frmMain
         ' After a "-m" start, the first restore also attaches the owner and shows the shadow form,
         ' which Load skipped.
         If bStartupHidden Then
-            WindowState = FormWindowState.Normal
             Owner = fMainShadow
             fMainShadow.Show()
+            ' Restored after the shadow is shown, so the clock comes up above the window that owns it.
+            WindowState = FormWindowState.Normal
             bStartupHidden = False
         Else
             f2 = fMainShadow
@@ -365,12 +372,10 @@ Public Class frmMain
     End Sub
 
     Public Sub picBtnMini_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles picBtnMini.Click
+        ' With tray mode on, the shadow then hides itself entirely once minimized, and only the
+        ' NotifyIcon click brings it back via ShowForm.
+        fMainShadow.bHideWhenMinimized = bShowInTray
         fMainShadow.WindowState = FormWindowState.Minimized
-        ' With tray mode on, the shadow is hidden entirely, and only the NotifyIcon click brings
-        ' it back via ShowForm.
-        If bShowInTray Then
-            fMainShadow.Hide()
-        End If
 
     End Sub
 #End Region
@@ -671,6 +676,8 @@ Public Class frmMain
         Dim p As PictureBox
 
         p = CType(sender, PictureBox)
+        ' The close picture's Click has already closed and disposed the form by its MouseUp.
+        If p.IsDisposed Then Exit Sub
         Destroy(p)
         p.Image = Image.FromFile(CStr(p.Tag(0)))
 

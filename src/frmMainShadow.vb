@@ -18,4 +18,15 @@ Public Class frmMainShadow
         Location = New Point(fMain.Location.X + 50, fMain.Location.Y + 50)
         Me.TopMost = bKeepTop
     End Sub
+
+    ' Set by the minimize picture in tray mode.
+    Public bHideWhenMinimized As Boolean
+
+    Private Sub frmMainShadow_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' Hidden only once minimized, so the windows it owns have gone with it.
+        If bHideWhenMinimized AndAlso WindowState = FormWindowState.Minimized Then
+            bHideWhenMinimized = False
+            Hide()
+        End If
+    End Sub
 End Class

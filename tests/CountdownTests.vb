@@ -39,6 +39,24 @@ Public Class CountdownTests
     End Sub
 
     <Fact>
+    Public Sub ATypedTimeIsWhatTheCountdownGetsOnTheFirstTryAndTheNext()
+        Dim type As Action(Of NumericUpDown, String) = Sub(field, text) field.Controls.OfType(Of TextBox)().First().Text = text
+        Dim s As frmCountdownSettings = OpenSettings()
+        Run(Sub()
+                type(s.nudSec, "8")
+                s.btnOK.PerformClick()
+            End Sub)
+        Assert.Equal({"00", "00", "08"}, {Countdown.Hour, Countdown.Min, Countdown.Sec})
+        s = OpenSettings()
+        Run(Sub()
+                type(s.nudMin, "1")
+                type(s.nudSec, "5")
+                s.btnOK.PerformClick()
+            End Sub)
+        Assert.Equal({"00", "01", "05"}, {Countdown.Hour, Countdown.Min, Countdown.Sec})
+    End Sub
+
+    <Fact>
     Public Sub PauseKeepsTheRemainingTimeAndStopResetAndZeroTime()
         Dim label As Func(Of String) = Function() fCountdown.lblSec.Text
         Run(Sub()

@@ -7,6 +7,8 @@ Public Class MainTests
     <Fact>
     Public Sub StartShowsTheTrialNoticeThenTodaysClockTicking()
         Assert.Equal("&Use Trial Version", TrialNotice)
+        ' Load runs once, so the notice shows once.
+        Assert.Equal(1, TrialNotices)
         Assert.True(Run(Function() fMain.Visible AndAlso fMainShadow.Visible))
         Assert.Equal(Now.ToString("MMM dd, yyyy"), Run(Function() fMain.lblDate.Text))
         ' Each tick replaces the digit images (Destroy, then a new one) without a layout fault.
@@ -44,13 +46,27 @@ Public Class MainTests
     End Sub
 
     <Fact>
-    Public Sub MinimizeToTheTrayAndRestoreFromTheTrayIcon()
-        Run(Sub() bShowInTray = True)
-        Run(Sub() fMain.picBtnMini_Click(Nothing, Nothing))
+    Public Sub MinimizeToTheTrayTakesTheWindowsOffAndTheTrayIconBringsThemBack()
+        Run(Sub()
+                bShowInTray = True
+                Fire(fMain, "picBtnAnalog_Click")
+                fMain.picBtnMini_Click(Nothing, Nothing)
+            End Sub)
+        ' The window manager minimizes the clock and the analog clock with the shadow that owns them.
+        Assert.True(WaitUntil(Function() fMain.WindowState = FormWindowState.Minimized AndAlso fAnalogClock.WindowState = FormWindowState.Minimized))
         Assert.False(Run(Function() fMainShadow.Visible))
         Run(Sub() Fire(fMain, "NotifyIcon_Click"))
-        Assert.Equal(FormWindowState.Normal, Run(Function() fMainShadow.WindowState))
-        Assert.True(Run(Function() fMainShadow.Visible))
+        Assert.True(WaitUntil(Function() fMain.WindowState = FormWindowState.Normal AndAlso fAnalogClock.WindowState = FormWindowState.Normal))
+        Assert.True(Run(Function() fMainShadow.Visible AndAlso fMainShadow.WindowState = FormWindowState.Normal))
+        Run(Sub() Fire(fMain, "picBtnAnalog_Click"))
+    End Sub
+
+    <Fact>
+    Public Sub StartWithMinusMIsMinimizedWithoutTheNoticeUntilTheTrayIconBringsTheClockBack()
+        Dim report As String = Child("-m")
+        Assert.Contains("minimized=True", report)
+        Assert.Contains("restored=Normal|True|True", report)
+        Assert.Contains("Notices=0", report)
     End Sub
 
     <Fact>

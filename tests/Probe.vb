@@ -21,9 +21,26 @@ Module Probe
         Console.WriteLine("loaded")
         If args(0) = "change" Then
             Change()
-            ' Closing ends the program, which then writes its registry as it ends.
-            Run(Sub() fMain.Close())
+            ' Drags the clock 20 right and 15 down, then closes it by its close picture, as a user
+            ' does; closing ends the program, which then writes its registry as it ends.
+            Dim spot As Point = Run(Function() fMain.PointToScreen(New Point(10, 10)))
+            Xdo("mousemove " & spot.X & " " & spot.Y & " click 1 mousedown 1")
+            Xdo("mousemove_relative 20 15")
+            Xdo("mouseup 1")
+            Dim close As Point = Run(Function() fMain.picBtnClose.PointToScreen(New Point(5, 5)))
+            Xdo("mousemove " & close.X & " " & close.Y & " click 1")
+            For i As Integer = 1 To 100
+                If fMain.IsDisposed Then Exit For
+                Threading.Thread.Sleep(50)
+            Next
             Return
+        ElseIf args(0) = "-m" Then
+            ' Started minimized; the window manager iconifies the clock once it is shown.
+            Console.WriteLine("minimized=" & WaitUntil(Function() fMain.WindowState = FormWindowState.Minimized))
+            Run(Sub() Fire(fMain, "NotifyIcon_Click"))
+            WaitUntil(Function() fMain.WindowState = FormWindowState.Normal)
+            Console.WriteLine(Run(Function() "restored=" & fMain.WindowState.ToString & "|" & fMain.Visible & "|" & fMainShadow.Visible))
+            Console.WriteLine(Run(AddressOf Report))
         Else
             ' One tick of TimerMain, which plays the alarm sound while an alarm is sounding.
             Threading.Thread.Sleep(1500)
@@ -47,6 +64,9 @@ Module Probe
                 Alarm.RecurrentDay(1) = 15
                 Countdown.Hour = "01" : Countdown.Min = "30" : Countdown.Sec = "05"
                 Countdown.Reminder = "tea"
+                ' The analog clock shown and hidden again, so its Closing runs as the program ends.
+                Fire(fMain, "picBtnAnalog_Click")
+                Fire(fMain, "picBtnAnalog_Click")
                 Fire(fMain, "picBtnWorldClock_Click")
             End Sub)
         Post(Sub() Fire(fWorldTime, "btnselect_Click"))
@@ -67,7 +87,8 @@ Module Probe
             "Countdown=" & Countdown.Hour & "." & Countdown.Min & "." & Countdown.Sec & "|" & Countdown.Reminder,
             "World0=" & WC.Data(0) & "|" & WC.Country(0) & "|" & WC.City(0) & "|" & WC.bDST(0),
             "World2=" & WC.Data(2) & "|" & WC.CountryFile(2) & "|" & WC.City(2) & "|" & WC.bDST(2),
-            "AlarmMode=" & AlarmMode.ToString}
+            "AlarmMode=" & AlarmMode.ToString, "Location=" & fMain.Location.X & "," & fMain.Location.Y,
+            "Notices=" & TrialNotices}
         For i As Integer = 0 To 1
             lines.Add("Alarm" & i & "=" & Alarm.aTime(i).ToString("HH:mm") & "|" & Alarm.aDate(i).ToString("yyyy-MM-dd") & "|" &
                 Alarm.bSetTime(i) & "|" & Alarm.bSetDate(i) & "|" & Alarm.bRecurrent(i) & "|" & Alarm.RecurrentType(i).ToString & "|" &
@@ -78,6 +99,12 @@ Module Probe
         Next
         Return String.Join(vbLf, lines)
     End Function
+
+    ''' <summary>Runs xdotool with the given commands and waits for the clock to handle them.</summary>
+    Private Sub Xdo(ByVal commands As String)
+        Diagnostics.Process.Start("xdotool", commands).WaitForExit()
+        Threading.Thread.Sleep(500)
+    End Sub
 
     ''' <summary>A new, empty folder for a child's HOME and registry.</summary>
     Function NewHome() As String

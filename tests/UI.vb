@@ -4,6 +4,7 @@
 ''' </summary>
 Module UI
     Public TrialNotice As String
+    Public TrialNotices As Integer
     Private Started As Boolean
 
     ''' <summary>Starts the program once a process and goes on behind the trial notice.</summary>
@@ -31,6 +32,7 @@ Module UI
             Dim about As frmAbout = OpenForm(Of frmAbout)()
             If about IsNot Nothing Then
                 TrialNotice = Run(Function() about.btnOK.Text)
+                TrialNotices += 1
                 Run(Sub() about.btnOK.PerformClick())
             End If
         Loop
@@ -82,6 +84,15 @@ Module UI
         If Not done.WaitOne(30000) Then Throw New TimeoutException("UI thread")
         If fault IsNot Nothing Then Throw New Reflection.TargetInvocationException(fault)
         Return result
+    End Function
+
+    ''' <summary>Waits up to 10 seconds for a condition read on the UI thread, as the window manager acts in its own time.</summary>
+    Function WaitUntil(ByVal f As Func(Of Boolean)) As Boolean
+        For i As Integer = 1 To 200
+            If Run(f) Then Return True
+            Thread.Sleep(50)
+        Next
+        Return False
     End Function
 
     ''' <summary>
