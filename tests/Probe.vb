@@ -24,7 +24,10 @@ Module Probe
             ' Drags the clock 20 right and 15 down, then closes it by its close picture, as a user
             ' does; closing ends the program, which then writes its registry as it ends.
             Dim spot As Point = Run(Function() fMain.PointToScreen(New Point(10, 10)))
-            Xdo("mousemove " & spot.X & " " & spot.Y & " click 1 mousedown 1")
+            ' The focus click, then the press after a wait: under a window manager Mono takes the
+            ' first click on a window as focus.
+            Xdo("mousemove " & spot.X & " " & spot.Y & " click 1")
+            Xdo("mousedown 1")
             Xdo("mousemove_relative 20 15")
             Xdo("mouseup 1")
             Dim close As Point = Run(Function() fMain.picBtnClose.PointToScreen(New Point(5, 5)))
@@ -111,12 +114,22 @@ Module Probe
         Return IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
     End Function
 
-    ''' <summary>Runs this program with a scenario in a registry of its own; returns stdout, then stderr.</summary>
+    ''' <summary>
+    ''' Runs this program with a scenario in a registry of its own; returns stdout, then stderr. It
+    ''' runs on a screen of its own without a window manager, where no window of the test process
+    ''' takes its clicks and Mono keeps the clock's Location (openbox, taking the window over on a
+    ''' busy machine, at times leaves Mono with 0,0). The minimized start needs the window manager:
+    ''' it shares the test's screen and openbox.
+    ''' </summary>
     Function Child(ByVal scenario As String, Optional ByVal home As String = Nothing) As String
         If home Is Nothing Then home = NewHome()
         Dim info As New Diagnostics.ProcessStartInfo("mono", "aClock.Tests.exe " & scenario) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
             .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        If scenario <> "-m" Then
+            info.Arguments = "-a -s ""-screen 0 1024x768x24"" mono " & info.Arguments
+            info.FileName = "xvfb-run"
+        End If
         info.EnvironmentVariables("HOME") = home
         info.EnvironmentVariables("MONO_REGISTRY_PATH") = home & "/machine"
         Using p As Diagnostics.Process = Diagnostics.Process.Start(info)
