@@ -127,7 +127,9 @@ Module Probe
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
             .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         If scenario <> "-m" Then
-            info.Arguments = "-a -s ""-screen 0 1024x768x24"" mono " & info.Arguments
+            ' -noreset: a server reset while Mono connects (seen on a busy machine) fails its start
+            ' with "Could not open display".
+            info.Arguments = "-a -s ""-screen 0 1024x768x24 -noreset"" mono " & info.Arguments
             info.FileName = "xvfb-run"
         End If
         info.EnvironmentVariables("HOME") = home
