@@ -123,7 +123,10 @@ Module UI
         Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible AndAlso f.GetType().Name = "MessageBoxForm")
     End Function
 
-    ''' <summary>Waits for the message box that a posted action opened, answers it and returns its caption.</summary>
+    ''' <summary>
+    ''' Waits for the message box that a posted action opened, answers it and returns its caption
+    ''' once the box has closed, so that the code after the box has run.
+    ''' </summary>
     Function Answer(Optional ByVal result As DialogResult = DialogResult.OK) As String
         For i As Integer = 1 To 300
             Dim caption As String = Run(Function()
@@ -132,7 +135,10 @@ Module UI
                                             box.DialogResult = result
                                             Return box.Text
                                         End Function)
-            If caption IsNot Nothing Then Return caption
+            If caption IsNot Nothing Then
+                WaitUntil(Function() MessageBoxOpen() Is Nothing)
+                Return caption
+            End If
             Thread.Sleep(50)
         Next
         Throw New TimeoutException("message box")
