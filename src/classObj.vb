@@ -188,10 +188,12 @@ Public Class classSync
             tcp.Connect(IP, 13)
             stm = tcp.GetStream
         Catch Ex As SocketException
+            tcp.Close()
             ShowErr(txt)
             MessageBox.Show("Unable to connect to the server. it may be for one of the following reasons:" & Chr(32) & Chr(32) & Chr(32) & Chr(32) & Chr(32) & vbCrLf & "You are not connected to the Internet." & vbCrLf & "Your personal or network firewall prevents clock synchronization." & vbCrLf & "The Internet time server is too busy or not available for some reason.", "Connection Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         Catch Ex As Exception
+            tcp.Close()
             ShowErr(txt)
             MessageBox.Show(Ex.Message & Chr(32) & Chr(32) & Chr(32) & Chr(32) & Chr(32), "Connection Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Exit Sub
@@ -212,7 +214,9 @@ Public Class classSync
         If Not NTPCode = "0" Then
             txt.Text &= "Error occured when receiving data. Please try the other servers."
         Else
-            txt.Text &= "OK" & vbCrLf & "The time has been successfully synchronized." & vbCrLf & SyncTime(response.Trim, txt)
+            ' SyncTime returns Nothing when the reply cannot be read, after showing the failure.
+            Dim SyncedTime As String = SyncTime(response.Trim, txt)
+            If SyncedTime IsNot Nothing Then txt.Text &= "OK" & vbCrLf & "The time has been successfully synchronized." & vbCrLf & SyncedTime
         End If
         tcp.Close()
         stm.Close()

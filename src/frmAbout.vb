@@ -29,7 +29,7 @@ Public Class frmAbout
             PanelBuy.Visible = False
             ' The panels are docked top, so hiding PanelBuy moves PanelInfo up; the height is
             ' shrunk to drop the empty gap.
-            Me.ClientSize = New Size(Me.Width, _
+            Me.ClientSize = New Size(Me.ClientSize.Width, _
                 PanelHeader.Height + PanelInfo.Height)
         Else
             'aClock Pro trial version
@@ -45,7 +45,7 @@ Public Class frmAbout
                         CStr(nDays) + " Days Left")
                 End If
             End If
-            Me.ClientSize = New Size(Me.Width, _
+            Me.ClientSize = New Size(Me.ClientSize.Width, _
                 PanelHeader.Height + PanelInfo.Height + PanelBuy.Height)
         End If
 

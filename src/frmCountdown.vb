@@ -236,6 +236,7 @@ Public Class frmCountdown
 
         Dim SetCountdown As New frmCountdownSettings
         SetCountdown.ShowDialog()
+        SetCountdown.Dispose()
     End Sub
 
     Private Sub pb_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picBtnSetTimer.MouseEnter, picBtnStart.MouseEnter, picBtnStop.MouseEnter, picBtnClose.MouseEnter, picBtnMini.MouseEnter, picBtnReset.MouseEnter, picBtnPause.MouseEnter

@@ -294,7 +294,7 @@ Public Class frmMain
             Alarm.Max = 9
         Else
             Alarm.Max = CByte(alarmKey.GetValue("AlarmMax", 9))
-            If Alarm.Max > 30 Then Alarm.Max = 30
+            If Alarm.Max > 29 Then Alarm.Max = 29
         End If
 
         'Alarm Settings
@@ -337,6 +337,7 @@ Public Class frmMain
             frm.btnOK.Text = "&Use Trial Version"
         End If
         frm.ShowDialog()
+        frm.Dispose()
 
     End Sub
 
@@ -565,11 +566,11 @@ Public Class frmMain
             .lblTime.Text = (Alarm.aTime(index).ToString("hh:mm tt").ToLower & _
                 IIf(Alarm.bSetDate(index), Alarm.aDate(index).Date.ToString(", MMM dd yyyy"), "").ToString)
             If Prompt = Re.Monthly.ToString Then
-                ' Adds an ordinal for monthly alarms: 2 gives "2nd day" and 5 gives "5th day".
+                ' Adds an ordinal for monthly alarms: 2 gives "2nd day", 5 gives "5th day" and 21 "21st day".
                 .lblTime.Text &= ", " & Switch( _
-                    CByte(Alarm.RecurrentDay(index)) = 1, "1st day", _
-                    CByte(Alarm.RecurrentDay(index)) = 2, "2nd day", _
-                    CByte(Alarm.RecurrentDay(index)) = 3, "3rd day", _
+                    CByte(Alarm.RecurrentDay(index)) = 1 OrElse CByte(Alarm.RecurrentDay(index)) = 21 OrElse CByte(Alarm.RecurrentDay(index)) = 31, CStr(Alarm.RecurrentDay(index)) & "st day", _
+                    CByte(Alarm.RecurrentDay(index)) = 2 OrElse CByte(Alarm.RecurrentDay(index)) = 22, CStr(Alarm.RecurrentDay(index)) & "nd day", _
+                    CByte(Alarm.RecurrentDay(index)) = 3 OrElse CByte(Alarm.RecurrentDay(index)) = 23, CStr(Alarm.RecurrentDay(index)) & "rd day", _
                     CByte(Alarm.RecurrentDay(index)) > 3, CStr(Alarm.RecurrentDay(index)) & "th day")
             ElseIf Prompt <> "(Done)" Then
                 .lblTime.Text &= ", " & Prompt

@@ -116,6 +116,7 @@ Public Class frmSettings
             registry.SetValue("aClockPro", "")
         End If
 
+        registry.Close()
         registry = Nothing
         Microsoft.Win32.Registry.CurrentUser.Close()
 
@@ -147,7 +148,7 @@ Public Class frmSettings
 
         With CType(sender, System.Windows.Forms.RadioButton)
             selectedValue = CByte(.Tag)
-            If selectedValue = SelFont Then
+            If selectedValue = tempFont Then
                 Exit Sub
             End If
 

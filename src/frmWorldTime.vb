@@ -21,9 +21,10 @@ Friend Class frmWorldTime
         Dim zonename As String = IIf(TimeZone.CurrentTimeZone.IsDaylightSavingTime(Now), TimeZone.CurrentTimeZone.DaylightName, TimeZone.CurrentTimeZone.StandardName)
         LocalTime = Date.Now.ToString("zzz")
         ' The "zzz" format gives the offset as "+05:30". Characters 0-2 hold the signed hour
-        ' ("+05" gives 5) and characters 4-5 hold the minutes ("30").
+        ' ("+05" gives 5) and characters 4-5 hold the minutes ("30"), which take the hour's sign.
         LocalHour = Val(LocalTime.Substring(0, 3))
         LocalMin = Val(LocalTime.Substring(4, 2))
+        If LocalHour < 0 Then LocalMin = -LocalMin
         lblLocalTimeZone.Text = "Local Time Zone: " & zonename & " GMT" & LocalTime
 
 		' ImportDST must run before GetHourMin, since GetHourMin calls DiffTime, which reads the

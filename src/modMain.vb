@@ -314,6 +314,7 @@ Module modMain
 			rk.SetValue("WorldClockString" & i, WC.Data(i))
 			rk.SetValue("WorldClockDST" & i, WC.bDST(i))
 		Next
+		rk.Close()
 		rk = Nothing
 		rk2 = Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro\Alarm", True)
 		rk2.SetValue("AlarmMax", Alarm.Max)
@@ -332,6 +333,7 @@ Module modMain
 			rk2.SetValue("AlarmReminder" & i, Alarm.Reminder(i))
 			rk2.SetValue("AlarmStatus" & i, Alarm.Status(i))
 		Next
+		rk2.Close()
 		rk2 = Nothing
 		Registry.CurrentUser.Close()
 	End Sub

@@ -45,6 +45,7 @@ Module Probe
             Console.WriteLine(Run(Function() "restored=" & fMain.WindowState.ToString & "|" & fMain.Visible & "|" & fMainShadow.Visible))
             Console.WriteLine(Run(AddressOf Report))
         Else
+            If args(0) = "world" Then Run(Sub() Fire(fMain, "picBtnWorldClock_Click"))
             ' One tick of TimerMain, which plays the alarm sound while an alarm is sounding.
             Threading.Thread.Sleep(1500)
             Console.WriteLine(Run(AddressOf Report))
@@ -91,7 +92,7 @@ Module Probe
             "World0=" & WC.Data(0) & "|" & WC.Country(0) & "|" & WC.City(0) & "|" & WC.bDST(0),
             "World2=" & WC.Data(2) & "|" & WC.CountryFile(2) & "|" & WC.City(2) & "|" & WC.bDST(2),
             "AlarmMode=" & AlarmMode.ToString, "Location=" & fMain.Location.X & "," & fMain.Location.Y,
-            "Notices=" & TrialNotices}
+            "Notices=" & TrialNotices, "WorldHead0=" & fWorldTime.lblLocation.Text}
         For i As Integer = 0 To 1
             lines.Add("Alarm" & i & "=" & Alarm.aTime(i).ToString("HH:mm") & "|" & Alarm.aDate(i).ToString("yyyy-MM-dd") & "|" &
                 Alarm.bSetTime(i) & "|" & Alarm.bSetDate(i) & "|" & Alarm.bRecurrent(i) & "|" & Alarm.RecurrentType(i).ToString & "|" &
@@ -115,13 +116,13 @@ Module Probe
     End Function
 
     ''' <summary>
-    ''' Runs this program with a scenario in a registry of its own; returns stdout, then stderr. It
-    ''' runs on a screen of its own without a window manager, where no window of the test process
-    ''' takes its clicks and Mono keeps the clock's Location (openbox, taking the window over on a
-    ''' busy machine, at times leaves Mono with 0,0). The minimized start needs the window manager:
-    ''' it shares the test's screen and openbox.
+    ''' Runs this program with a scenario in a registry of its own, and in the time zone given if
+    ''' any; returns stdout, then stderr. It runs on a screen of its own without a window manager,
+    ''' where no window of the test process takes its clicks and Mono keeps the clock's Location
+    ''' (openbox, taking the window over on a busy machine, at times leaves Mono with 0,0). The
+    ''' minimized start needs the window manager: it shares the test's screen and openbox.
     ''' </summary>
-    Function Child(ByVal scenario As String, Optional ByVal home As String = Nothing) As String
+    Function Child(ByVal scenario As String, Optional ByVal home As String = Nothing, Optional ByVal timeZone As String = Nothing) As String
         If home Is Nothing Then home = NewHome()
         Dim info As New Diagnostics.ProcessStartInfo("mono", "aClock.Tests.exe " & scenario) With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True,
@@ -134,6 +135,7 @@ Module Probe
         End If
         info.EnvironmentVariables("HOME") = home
         info.EnvironmentVariables("MONO_REGISTRY_PATH") = home & "/machine"
+        If timeZone IsNot Nothing Then info.EnvironmentVariables("TZ") = timeZone
         Using p As Diagnostics.Process = Diagnostics.Process.Start(info)
             Dim err As Threading.Tasks.Task(Of String) = p.StandardError.ReadToEndAsync()
             Dim out As String = p.StandardOutput.ReadToEnd()

@@ -51,6 +51,15 @@ Public Class SettingsTests
         Assert.Equal(3, SelFont)
         Assert.True(bStartup)
 
+        ' Another font, then the saved one again: the saved one stays.
+        s = OpenSettings()
+        Run(Sub()
+                s.radioFont1.Checked = True
+                s.radioFont3.Checked = True
+                s.btnclose.PerformClick()
+            End Sub)
+        Assert.Equal(3, SelFont)
+
         s = OpenSettings()
         Run(Sub()
                 s.ckbStartup.Checked = False
@@ -87,15 +96,32 @@ Public Class SettingsTests
             Assert.True(setTo.Success, clock)
             Assert.InRange((Date.Parse(setTo.Groups(1).Value) - Now).Duration.TotalSeconds, 0, 5)
 
-            ' Nothing listens on this loopback address; choosing a server reads the setting again.
-            key.SetValue("TimeServer", "127.0.0.2")
-            Run(Sub() s.cboServer.SelectedIndex = 1)
-            Post(Sub()
-                     s.btnSync.PerformClick()
-                     Fire(s, "TimerSync_Tick")
-                 End Sub)
-            Assert.Equal("Connection Error", Answer())
-            Assert.Equal("Connection Failure", Run(Function() s.txtStatus.Text))
+            ' A failing sync from the server of the setting, chosen anew: the box's caption and the status.
+            Dim failed As Func(Of String, Integer, String()) = Function(address, index)
+                                                                   key.SetValue("TimeServer", address)
+                                                                   Run(Sub() s.cboServer.SelectedIndex = index)
+                                                                   Post(Sub()
+                                                                            s.btnSync.PerformClick()
+                                                                            Fire(s, "TimerSync_Tick")
+                                                                        End Sub)
+                                                                   Return {Answer(), Run(Function() s.txtStatus.Text)}
+                                                               End Function
+
+            ' A healthy reply whose date cannot be read shows the failure, not a success.
+            Dim bad As New Net.Sockets.TcpListener(Net.IPAddress.Parse("127.0.0.3"), 13)
+            bad.Start()
+            Dim reply As New Threading.Thread(Sub()
+                                                  Using c As Net.Sockets.TcpClient = bad.AcceptTcpClient()
+                                                      Dim b() As Byte = Text.Encoding.ASCII.GetBytes(Daytime.NistLine(Date.UtcNow).Replace("-", "/"))
+                                                      c.GetStream().Write(b, 0, b.Length)
+                                                  End Using
+                                              End Sub) With {.IsBackground = True}
+            reply.Start()
+            Assert.Equal({"", "Connection Failure"}, failed("127.0.0.3", 2))
+            bad.Stop()
+
+            ' Nothing listens on this loopback address.
+            Assert.Equal({"Connection Error", "Connection Failure"}, failed("127.0.0.2", 1))
             Run(Sub() s.btnCancel.PerformClick())
         Finally
             key.DeleteValue("TimeServer")

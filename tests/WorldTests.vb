@@ -80,6 +80,15 @@ Public Class WorldTests
     End Sub
 
     <Fact>
+    Public Sub ALocalZoneBehindGmtByHoursAndMinutesGivesTheRightGap()
+        ' St. John's is 3:30 behind GMT (2:30 in summer); each clock is Canberra, GMT+10:00 by default.
+        Dim head As String = Child("world", timeZone:="America/St_Johns").Split(CChar(vbLf)).Single(Function(l) l.StartsWith("WorldHead0=")).Substring(11)
+        Dim dst As Boolean = head.EndsWith(", DST")
+        Dim gap As Integer = 600 + If(dst, 60, 0) - CInt(TimeZoneInfo.FindSystemTimeZoneById("America/St_Johns").GetUtcOffset(Date.UtcNow).TotalMinutes)
+        Assert.Equal("Canberra *, +" & gap \ 60 & ":" & (gap Mod 60).ToString("00") & " hrs" & If(dst, ", DST", ""), head)
+    End Sub
+
+    <Fact>
     Public Sub TwelveTwentyFourSwitchChangesTheWorldClockFormat()
         Run(Sub() Fire(fMain, "picBtn24AMPM_Click", fMain.picBtn24hrs))
         Assert.Matches("^\d\d:\d\d:\d\d$", Run(Function() fWorldTime.lblTime.Text))
