@@ -99,8 +99,8 @@ Partial Public Class frmAlarm
         If Alarm.bRecurrent(i) Then
             Select Case Alarm.RecurrentType(i)
                 Case Re.Monthly
-                    ' Monthly alarms show the day of the month, for example 2 gives "2nd day" and 22 "22nd day".
-                    Me.view.Items(i).SubItems(0).Text &= ", " & CType(Switch(Alarm.RecurrentDay(i) = 1 OrElse Alarm.RecurrentDay(i) = 21 OrElse Alarm.RecurrentDay(i) = 31, Alarm.RecurrentDay(i) & "st day", Alarm.RecurrentDay(i) = 2 OrElse Alarm.RecurrentDay(i) = 22, Alarm.RecurrentDay(i) & "nd day", Alarm.RecurrentDay(i) = 3 OrElse Alarm.RecurrentDay(i) = 23, Alarm.RecurrentDay(i) & "rd day", Alarm.RecurrentDay(i) > 3, (Alarm.RecurrentDay(i) & "th day")), String)
+                    ' Monthly alarms show the day of the month, for example 2 gives "2nd day".
+                    Me.view.Items(i).SubItems(0).Text &= ", " & DayOrdinal(Alarm.RecurrentDay(i))
                 Case Else
                     Me.view.Items(i).SubItems(0).Text &= ", " & Alarm.RecurrentType(i).ToString
             End Select

@@ -121,7 +121,7 @@ Public Class frmAlarmSettings
                 cboReDetails.Items.Add("2nd day")
                 cboReDetails.Items.Add("3rd day")
                 For i As Byte = 4 To 31
-                    cboReDetails.Items.Add(CStr(i) & CStr(Switch(i = 21 OrElse i = 31, "st", i = 22, "nd", i = 23, "rd", i > 3, "th")) & " day")
+                    cboReDetails.Items.Add(DayOrdinal(i))
                 Next
                 ' A stored day of 15 selects index 14, "15th day".
                 cboReDetails.SelectedIndex = CInt(Alarm.RecurrentDay(fAlarm.qIndex)) - 1

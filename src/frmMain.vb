@@ -294,7 +294,7 @@ Public Class frmMain
             Alarm.Max = 9
         Else
             Alarm.Max = CByte(alarmKey.GetValue("AlarmMax", 9))
-            If Alarm.Max > 29 Then Alarm.Max = 29
+            If Alarm.Max > StructureAlarm.Count Then Alarm.Max = StructureAlarm.Count
         End If
 
         'Alarm Settings
@@ -566,12 +566,8 @@ Public Class frmMain
             .lblTime.Text = (Alarm.aTime(index).ToString("hh:mm tt").ToLower & _
                 IIf(Alarm.bSetDate(index), Alarm.aDate(index).Date.ToString(", MMM dd yyyy"), "").ToString)
             If Prompt = Re.Monthly.ToString Then
-                ' Adds an ordinal for monthly alarms: 2 gives "2nd day", 5 gives "5th day" and 21 "21st day".
-                .lblTime.Text &= ", " & Switch( _
-                    CByte(Alarm.RecurrentDay(index)) = 1 OrElse CByte(Alarm.RecurrentDay(index)) = 21 OrElse CByte(Alarm.RecurrentDay(index)) = 31, CStr(Alarm.RecurrentDay(index)) & "st day", _
-                    CByte(Alarm.RecurrentDay(index)) = 2 OrElse CByte(Alarm.RecurrentDay(index)) = 22, CStr(Alarm.RecurrentDay(index)) & "nd day", _
-                    CByte(Alarm.RecurrentDay(index)) = 3 OrElse CByte(Alarm.RecurrentDay(index)) = 23, CStr(Alarm.RecurrentDay(index)) & "rd day", _
-                    CByte(Alarm.RecurrentDay(index)) > 3, CStr(Alarm.RecurrentDay(index)) & "th day")
+                ' Adds an ordinal for monthly alarms: 2 gives "2nd day" and 5 gives "5th day".
+                .lblTime.Text &= ", " & DayOrdinal(Alarm.RecurrentDay(index))
             ElseIf Prompt <> "(Done)" Then
                 .lblTime.Text &= ", " & Prompt
             End If

@@ -337,4 +337,10 @@ Module modMain
 		rk2 = Nothing
 		Registry.CurrentUser.Close()
 	End Sub
+	''' <summary>
+	''' A monthly alarm's day with its ordinal: 2 gives "2nd day", 5 "5th day" and 21 "21st day".
+	''' </summary>
+	Public Function DayOrdinal(ByVal day As Byte) As String
+		Return CStr(day) & CStr(Switch(day = 1 OrElse day = 21 OrElse day = 31, "st", day = 2 OrElse day = 22, "nd", day = 3 OrElse day = 23, "rd", day > 3, "th")) & " day"
+	End Function
 End Module
