@@ -14,7 +14,7 @@ Public Class SoundClass
 
     '发出警报
     Public Sub Alarm(ByVal Wav As String)
-        If Wav = "No Sound" Then Exit Sub
+        If Wav = NoSound Then Exit Sub
         sndPlaySound(AppPath & "\wav\" & Wav, 1)
     End Sub
 

@@ -109,7 +109,7 @@ Public Class frmMain
                 AndAlso (Alarm.aTime(byte1).Hour < Now.Hour _
                 OrElse (Alarm.aTime(byte1).Hour = Now.Hour _
                 AndAlso Alarm.aTime(byte1).Minute < Now.Minute))) Then
-                    ShowReminder(byte1, "(Missed)", Color.Tomato)
+                    ShowReminder(byte1, aMissed, Color.Tomato)
                 End If
             End If
         Next
@@ -224,8 +224,8 @@ Public Class frmMain
         Registry.CurrentUser.CreateSubKey(k)
         ' "no data" marks an absent value. The value "initial" is replaced by the quoted exe path
         ' plus " -m", so autostart opens minimized. Any non-empty value means autostart is on.
-        s = CStr(Registry.CurrentUser.OpenSubKey(k, True).GetValue("aClockPro", "no data"))
-        If s <> "no data" Then
+        s = CStr(Registry.CurrentUser.OpenSubKey(k, True).GetValue("aClockPro", NoData))
+        If s <> NoData Then
             If s = "initial" Then
                 Registry.CurrentUser.OpenSubKey(k, True).SetValue("aClockPro", """" & AppPath & "\aclockpro.exe" & """" & " -m")
             End If
@@ -298,9 +298,9 @@ Public Class frmMain
         End If
 
         'Alarm Settings
-        For byte1 = 0 To 29
-            s = CStr(alarmKey.GetValue("AlarmTime" & byte1, "no data"))
-            If s = "no data" Then
+        For byte1 = 0 To StructureAlarm.Count
+            s = CStr(alarmKey.GetValue("AlarmTime" & byte1, NoData))
+            If s = NoData Then
                 ' With no saved time, slot n defaults to n hours past midnight; slot 3 gets 03:00.
                 Alarm.aTime(byte1) = CDate("1/1/2000 ").AddHours(byte1)
             Else
@@ -442,7 +442,7 @@ Public Class frmMain
     End Sub
     Public Sub DisableAltF4(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
         'only from frmSettings
-        If e.KeyData = 262259 Then e.Handled = True
+        If e.KeyData = (Keys.Alt Or Keys.F4) Then e.Handled = True
     End Sub
 
     Private Sub Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
@@ -480,16 +480,16 @@ Public Class frmMain
                 'check and set past time/date
                 If Alarm.bSetTime(byte1) AndAlso Alarm.bSetDate(byte1) Then
                     If Alarm.aDate(byte1).Date < Now.Date Then
-                        ShowReminder(byte1, "(Past)", Color.Tomato)
+                        ShowReminder(byte1, aPast, Color.Tomato)
                     ElseIf Alarm.aDate(byte1).Date = Now.Date Then
                         If Alarm.aTime(byte1).Hour = Now.Hour Then
                             If Alarm.aTime(byte1).Minute = Now.Minute Then
-                                ShowReminder(byte1, "(Done)", iColor.Orange)
+                                ShowReminder(byte1, aDone, iColor.Orange)
                             ElseIf Alarm.aTime(byte1).Minute < Now.Minute Then
-                                ShowReminder(byte1, "(Past)", Color.Tomato)
+                                ShowReminder(byte1, aPast, Color.Tomato)
                             End If
                         ElseIf Alarm.aTime(byte1).Hour < Now.Hour Then
-                            ShowReminder(byte1, "(Past)", Color.Tomato)
+                            ShowReminder(byte1, aPast, Color.Tomato)
                         End If
                     End If
                 End If
@@ -524,7 +524,7 @@ Public Class frmMain
                         End Select
                     Else
                         ' A non-recurrent undated alarm fires once; ShowReminder disarms it.
-                        ShowReminder(byte1, "(Done)", iColor.Orange)
+                        ShowReminder(byte1, aDone, iColor.Orange)
                     End If
                 Else
                     'to enable alarm reminder to be displayed since one minute recheck the specific alarm
@@ -548,7 +548,7 @@ Public Class frmMain
         modMain.ShowIcon()
         ' Past and missed alarms only show a pop-up. They do not start the sound or bring the
         ' clock forward.
-        If Prompt <> "(Past)" AndAlso Prompt <> "(Missed)" Then
+        If Prompt <> aPast AndAlso Prompt <> aMissed Then
             If AlarmMode = M.Countdown Then
                 AlarmMode = M.Both
             ElseIf AlarmMode = M.Non Then
@@ -568,14 +568,14 @@ Public Class frmMain
             If Prompt = Re.Monthly.ToString Then
                 ' Adds an ordinal for monthly alarms: 2 gives "2nd day" and 5 gives "5th day".
                 .lblTime.Text &= ", " & DayOrdinal(Alarm.RecurrentDay(index))
-            ElseIf Prompt <> "(Done)" Then
+            ElseIf Prompt <> aDone Then
                 .lblTime.Text &= ", " & Prompt
             End If
             Select Case Prompt
-                Case "(Missed)"
+                Case aMissed
                     .txtReminder.Text = "This alarm is missed." & vbNewLine & Alarm.Reminder(index)
                     Alarm.Status(index) = "Missed"
-                Case "(Past)"
+                Case aPast
                     .txtReminder.Text = "The alarm time is past." & vbNewLine & Alarm.Reminder(index)
                     Alarm.Status(index) = "Past"
                 Case Else
@@ -585,7 +585,7 @@ Public Class frmMain
                     Else
                         .txtReminder.Text = Alarm.Reminder(index)
                     End If
-                    If Prompt = "(Done)" Then
+                    If Prompt = aDone Then
                         ' just done, set status to Done
                         Alarm.Status(index) = "Done"
                     End If
@@ -608,10 +608,10 @@ Public Class frmMain
         ' "Countdown Disabled" joined by CR/LF, 46 characters.
         If OSMajorVersion > 4 Then
             NotifyIcon.Text = "aClock.Pro" & _
-                    IIf(Alarm.bMain, Chr(13) & Chr(10) & "Alarm(s) On", Chr(13) & Chr(10) & "All Alarms Off").ToString
+                    IIf(Alarm.bMain, vbCrLf & "Alarm(s) On", vbCrLf & "All Alarms Off").ToString
 
             If bfrmCountdown Then
-                NotifyIcon.Text &= Chr(13) & Chr(10) & _
+                NotifyIcon.Text &= vbCrLf & _
                     IIf(fCountdown.TimerCountdown.Enabled, "Countdown: " & Countdown.hh & ":" & Countdown.mm & ":" & Countdown.ss, "Countdown Disabled").ToString
             End If
         Else

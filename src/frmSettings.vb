@@ -73,8 +73,8 @@ Public Class frmSettings
                 radioFont4.Checked = True
         End Select
 
-        If SelWavFile = "No Sound" Then
-            cboAlarm.Text = "No Sound"
+        If SelWavFile = NoSound Then
+            cboAlarm.Text = NoSound
         Else
             ' SelWavFile is stored with its extension, so the last 4 characters are cut to match
             ' the list entry.
@@ -97,7 +97,7 @@ Public Class frmSettings
         ' Index 0 is the "No Sound" entry added in the designer. The sound files are appended
         ' after it, so it stays first.
         If cboAlarm.SelectedIndex = 0 Then
-            SelWavFile = "No Sound"
+            SelWavFile = NoSound
         Else
             SelWavFile = cboAlarm.Text & ".wav"
         End If
@@ -135,7 +135,7 @@ Public Class frmSettings
     End Sub
 
     Private Sub btnAlarmTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAlarmTest.Click
-        If cboAlarm.Text = "No Sound" Then Exit Sub
+        If cboAlarm.Text = NoSound Then Exit Sub
         SOUNDS.Alarm(cboAlarm.Text & ".wav")
     End Sub
 
@@ -161,7 +161,7 @@ Public Class frmSettings
 
     Private Sub cboAlarm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboAlarm.SelectedIndexChanged
         If Not bSkip Then
-            If cboAlarm.Text = "No Sound" Then Exit Sub
+            If cboAlarm.Text = NoSound Then Exit Sub
             SOUNDS.Alarm(cboAlarm.Text & ".wav")
         End If
     End Sub

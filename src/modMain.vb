@@ -167,16 +167,16 @@ Module modMain
 		DST.Flag = New String(3) {}
 		' Thirty alarm slots (0 to 29), matching Alarm.Count and the 0 To 29 save loop; all ten
 		' alarm arrays must keep the same length.
-		Alarm.aDate = New Date(29) {}
-		Alarm.aTime = New Date(29) {}
-		Alarm.Status = New String(29) {}
-		Alarm.bSetDate = New Boolean(29) {}
-		Alarm.bSetTime = New Boolean(29) {}
-		Alarm.Reminder = New String(29) {}
-		Alarm.bRecurrent = New Boolean(29) {}
-		Alarm.RecurrentType = New Re(29) {}
-		Alarm.RecurrentDay = New Byte(29) {}
-		Alarm.bRecurrentReminder = New Boolean(29) {}
+		Alarm.aDate = New Date(StructureAlarm.Count) {}
+		Alarm.aTime = New Date(StructureAlarm.Count) {}
+		Alarm.Status = New String(StructureAlarm.Count) {}
+		Alarm.bSetDate = New Boolean(StructureAlarm.Count) {}
+		Alarm.bSetTime = New Boolean(StructureAlarm.Count) {}
+		Alarm.Reminder = New String(StructureAlarm.Count) {}
+		Alarm.bRecurrent = New Boolean(StructureAlarm.Count) {}
+		Alarm.RecurrentType = New Re(StructureAlarm.Count) {}
+		Alarm.RecurrentDay = New Byte(StructureAlarm.Count) {}
+		Alarm.bRecurrentReminder = New Boolean(StructureAlarm.Count) {}
 		Application.Run(fMain)
 	End Sub
 	Public Sub FileExists(ByVal filename As String)
@@ -318,7 +318,7 @@ Module modMain
 		rk = Nothing
 		rk2 = Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro\Alarm", True)
 		rk2.SetValue("AlarmMax", Alarm.Max)
-		For i = 0 To 29
+		For i = 0 To StructureAlarm.Count
 			rk2.SetValue("AlarmSetTime" & i, Alarm.bSetTime(i))
 			rk2.SetValue("AlarmSetDate" & i, Alarm.bSetDate(i))
 			rk2.SetValue("AlarmSetRecurrent" & i, Alarm.bRecurrent(i))
