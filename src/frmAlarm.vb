@@ -22,11 +22,11 @@ Partial Public Class frmAlarm
         ' Alarm.Max is the last index, not the count, so 10 alarms means Max = 9 and rows 0 to 9.
         For i = 0 To Alarm.Max
             Me.view.Items.Add("")
-            Me.view.Items(CInt(i)).BackColor = CType(IIf((i Mod 2 = 0), Color.White, iColor.LiteGray), Color)
-            Me.view.Items(CInt(i)).SubItems.Add("")
-            Me.view.Items(CInt(i)).SubItems.Add("")
+            Me.view.Items(i).BackColor = CType(IIf((i Mod 2 = 0), Color.White, iColor.LiteGray), Color)
+            Me.view.Items(i).SubItems.Add("")
+            Me.view.Items(i).SubItems.Add("")
             ' The fourth column holds the 1-based alarm number, so row 0 shows "01".
-            Me.view.Items(CInt(i)).SubItems.Add((i + 1).ToString("0#"))
+            Me.view.Items(i).SubItems.Add((i + 1).ToString("0#"))
         Next
         ViewColWidth(0) = CType(Me.view.Columns(0).Width, Short)
         ViewColWidth(1) = CType(Me.view.Columns(1).Width, Short)
@@ -79,7 +79,7 @@ Partial Public Class frmAlarm
             bSkip = True
             Dim i As Byte
             For i = 0 To Alarm.Max
-                Me.view.Items(CInt(i)).Selected = False
+                Me.view.Items(i).Selected = False
                 ShowFieldTime(i)
                 ShowFieldText(i)
                 ShowFieldImage(i)
@@ -111,9 +111,8 @@ Partial Public Class frmAlarm
     ''' Only the first line of the reminder, up to the first carriage return, appears in the list.
     ''' </summary>
     Sub ShowFieldText(ByVal i As Byte) 'update view when text alarm updated
-        Dim j() As Object = Alarm.Reminder(i).Split(ChrW(13))
-        Dim s = CType(j(0), String)
-        view.Items(i).SubItems(1).Text = s
+        Dim j() As String = Alarm.Reminder(i).Split(ChrW(13))
+        view.Items(i).SubItems(1).Text = j(0)
         view.Items(i).SubItems(2).Text = Alarm.Status(i)
     End Sub
 
@@ -123,11 +122,11 @@ Partial Public Class frmAlarm
     ''' </summary>
     Sub ShowFieldImage(ByVal i As Short)
         If Alarm.bRecurrent(i) AndAlso Alarm.bSetTime(i) Then
-            view.Items(i).ImageIndex = CType(2, Integer)
+            view.Items(i).ImageIndex = 2
         Else
             view.Items(i).ImageIndex = CType(IIf(Alarm.bSetTime(i), 1, 0), Integer)
         End If
-        If qIndex >= 0 Then lblAlarm.Text = CType("Alarm " & CType((qIndex + 1), String) & IIf(Alarm.bSetTime(CType(qIndex, Byte)), " ON", " OFF"), String)
+        If qIndex >= 0 Then lblAlarm.Text = CType("Alarm " & (qIndex + 1) & IIf(Alarm.bSetTime(qIndex), " ON", " OFF"), String)
     End Sub
 
     Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseMove, _
@@ -187,7 +186,7 @@ Partial Public Class frmAlarm
         If qIndex < 0 Then
             Dim i As Byte
             For i = 0 To CType((view.SelectedIndices.Count - 1), Byte)
-                Call ClearAlarm(CType(view.SelectedIndices(CInt(i)), Byte))
+                Call ClearAlarm(CType(view.SelectedIndices(i), Byte))
             Next
         Else
             Call ClearAlarm(CType(qIndex, Byte))
@@ -217,13 +216,13 @@ Partial Public Class frmAlarm
             Dim i As Byte
             For i = 0 To CType((view.SelectedIndices.Count - 1), Byte)
                 If ((sender Is btnActive) OrElse (sender Is Me.mAlarmOn)) Then
-                    Alarm.bSetTime(view.SelectedIndices(CInt(i))) = True
+                    Alarm.bSetTime(view.SelectedIndices(i)) = True
                 Else
-                    Alarm.bSetTime(view.SelectedIndices(CInt(i))) = False
+                    Alarm.bSetTime(view.SelectedIndices(i)) = False
                 End If
-                Alarm.Status(view.SelectedIndices(CInt(i))) = ""
-                Me.ShowFieldText(CType(view.SelectedIndices(CInt(i)), Byte))
-                Me.ShowFieldImage(CType(view.SelectedIndices(CInt(i)), Short))
+                Alarm.Status(view.SelectedIndices(i)) = ""
+                Me.ShowFieldText(CType(view.SelectedIndices(i), Byte))
+                Me.ShowFieldImage(CType(view.SelectedIndices(i), Short))
             Next
             modMain.ShowIcon()
         Else
@@ -250,9 +249,9 @@ Partial Public Class frmAlarm
             Me.mSetAlarm.Enabled = True
             Me.btnUp.Enabled = True : Me.btnDown.Enabled = True
             qIndex = CType(view.SelectedIndices(0), Short)
-            lblAlarm.Text = CType("Alarm " & CType((qIndex + 1), String) & IIf(Alarm.bSetTime(CType(qIndex, Byte)), " ON", " OFF"), String)
+            lblAlarm.Text = CType("Alarm " & (qIndex + 1) & IIf(Alarm.bSetTime(qIndex), " ON", " OFF"), String)
             bSkip = True
-            txtReminder.Text = Alarm.Reminder(CType(qIndex, Byte))
+            txtReminder.Text = Alarm.Reminder(qIndex)
             bSkip = False
             Me.ShowFieldTime(CType(qIndex, Byte))
         ElseIf view.SelectedIndices.Count > 1 Then
@@ -271,12 +270,12 @@ Partial Public Class frmAlarm
                 ' Lists at most the first 8 numbers, then the 9th followed by "...". For example,
                 ' rows 1, 4 and 6 give "Alarm 2, 5, 7".
                 For i = 0 To CType(IIf((.SelectedIndices.Count > 8), 7, (.SelectedIndices.Count - 2)), Byte)
-                    lblAlarm.Text &= CType(.SelectedIndices(CInt(i)) + 1, String) & ", "
+                    lblAlarm.Text &= (.SelectedIndices(i) + 1) & ", "
                 Next
                 If .SelectedIndices.Count > 8 Then
-                    lblAlarm.Text &= CType((.SelectedIndices(8) + 1), String) & "..."
+                    lblAlarm.Text &= (.SelectedIndices(8) + 1) & "..."
                 Else
-                    lblAlarm.Text &= CType((.SelectedIndices(.SelectedIndices.Count - 1) + 1), String)
+                    lblAlarm.Text &= (.SelectedIndices(.SelectedIndices.Count - 1) + 1)
                 End If
             End With
         End If
@@ -338,10 +337,10 @@ Partial Public Class frmAlarm
         ' Moves the selection silently, so the handler does not reload the reminder text. qIndex
         ' is then set here instead.
         bSkip = True
-        view.Items(CInt(qIndex)).Selected = False
-        view.Items(CInt(id)).Selected = True
+        view.Items(qIndex).Selected = False
+        view.Items(id).Selected = True
         bSkip = False
-        qIndex = CType(id, Byte)
+        qIndex = id
         Me.ShowFieldText(id)
         Me.ShowFieldTime(id)
         Me.ShowFieldImage(id)
@@ -372,10 +371,9 @@ Partial Public Class frmAlarm
     End Sub
 
     Private Sub SwitchVal(ByRef oo As Byte, ByRef tt As Byte)
-        ' The temporary is held as Re and converted back to Byte.
-        Dim ss As Re = CType(oo, Re)
+        Dim ss As Byte = oo
         oo = tt
-        tt = CType(ss, Byte)
+        tt = ss
     End Sub
 
     Private Sub CboMaxAlarm_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboMaxAlarm.SelectedIndexChanged
@@ -402,10 +400,10 @@ Partial Public Class frmAlarm
                 ' rows 10 to 19.
                 For i = CType(view.Items.Count, Byte) To view.Items.Count + Inc - 1
                     Me.view.Items.Add("")
-                    Me.view.Items(CInt(i)).BackColor = CType(IIf((i Mod 2 = 0), Color.White, iColor.LiteGray), Color)
-                    Me.view.Items(CInt(i)).SubItems.Add("")
-                    Me.view.Items(CInt(i)).SubItems.Add("")
-                    Me.view.Items(CInt(i)).SubItems.Add((i + 1).ToString("0#"))
+                    Me.view.Items(i).BackColor = CType(IIf((i Mod 2 = 0), Color.White, iColor.LiteGray), Color)
+                    Me.view.Items(i).SubItems.Add("")
+                    Me.view.Items(i).SubItems.Add("")
+                    Me.view.Items(i).SubItems.Add((i + 1).ToString("0#"))
                     Me.ShowFieldTime(i)
                     Me.ShowFieldText(i)
                     Me.ShowFieldImage(i)
@@ -421,7 +419,7 @@ Partial Public Class frmAlarm
                 ' flags are cleared so removed alarms no longer fire. Going from 30 to 15 removes
                 ' rows 29 down to 15.
                 For j = Inc + Alarm.Max To nMax + 1 Step -1
-                    view.Items(CInt(j)).Remove()
+                    view.Items(j).Remove()
                     Alarm.bSetTime(j) = False
                     Alarm.bRecurrent(j) = False
                     Alarm.bRecurrentReminder(j) = False
@@ -429,7 +427,7 @@ Partial Public Class frmAlarm
                 bSkip = True
                 ' The old qIndex may point at a removed row, so the selection is reset to row 0.
                 For j = 0 To Alarm.Max
-                    view.Items(CInt(j)).Selected = False
+                    view.Items(j).Selected = False
                 Next
                 bSkip = False
                 view.Items(0).Selected = True

@@ -112,7 +112,7 @@ Public Class frmAlarmSettings
                 Else
                     ' Matches by the enum name, so the Re weekday names must equal the aWeekly
                     ' entries.
-                    cboReDetails.SelectedItem = CType(Alarm.RecurrentType(fAlarm.qIndex), Re).ToString
+                    cboReDetails.SelectedItem = Alarm.RecurrentType(fAlarm.qIndex).ToString
                 End If
             Case 2
                 cboReDetails.Enabled = True

@@ -153,7 +153,7 @@ Public Class frmCountdown
         Countdown.hh = Fix(Diff / 3600).ToString("0#")
         Countdown.mm = (Fix(Diff / 60) Mod 60).ToString("0#")
         Countdown.ss = (Diff Mod 60).ToString("0#")
-        Me.lblSec.Text = CType(Diff, String) & " seconds"
+        Me.lblSec.Text = Diff & " seconds"
 
         ' While minimized, the digit images are not reloaded. The hh/mm/ss fields and lblSec are
         ' still updated on every tick.
@@ -274,7 +274,7 @@ Public Class frmCountdown
         If R <> 0 Then
             RVerify = 0
             Call ShowTimer(Countdown.Hour, Countdown.Min, Countdown.Sec)
-            Me.lblSec.Text = CType(R, String) & " seconds"
+            Me.lblSec.Text = R & " seconds"
             ' A disabled Start button marks a countdown as running or paused. Stop and Pause check
             ' this state.
             picBtnStart.Enabled = False
@@ -302,7 +302,7 @@ Public Class frmCountdown
             ' Resume only happens if a countdown was started and not stopped. RVerify keeps its
             ' count, so the countdown continues where it paused.
             If picBtnStart.Enabled = False Then
-                Me.lblSec.Text = CType(R - RVerify, String) & " seconds"
+                Me.lblSec.Text = (R - RVerify) & " seconds"
                 Call pb_MouseUp(picTxtPause, Nothing)
                 TimerCountdown.Enabled = True
             End If

@@ -342,8 +342,6 @@ Public Class frmMain
     End Sub
 
     Public Sub ShowForm()
-        Dim f2 As frmMainShadow
-
         ' After a "-m" start, the first restore also attaches the owner and shows the shadow form,
         ' which Load skipped.
         If bStartupHidden Then
@@ -353,12 +351,11 @@ Public Class frmMain
             WindowState = FormWindowState.Normal
             bStartupHidden = False
         Else
-            f2 = fMainShadow
             ' Mono reports a hidden (tray) window as Normal, so a hidden one counts as minimized.
-            If f2.WindowState = FormWindowState.Minimized OrElse Not f2.Visible Then
-                f2.ShowInTaskbar = True
-                f2.Visible = True
-                f2.WindowState = FormWindowState.Normal
+            If fMainShadow.WindowState = FormWindowState.Minimized OrElse Not fMainShadow.Visible Then
+                fMainShadow.ShowInTaskbar = True
+                fMainShadow.Visible = True
+                fMainShadow.WindowState = FormWindowState.Normal
                 If fCountdown.TimerCountdown.Enabled Then
                     fCountdown.ShowTimer(Countdown.hh, Countdown.mm, Countdown.ss)
                 End If
@@ -366,8 +363,7 @@ Public Class frmMain
                 ShowTime()
                 Refresh()
             End If
-            f2.Activate()
-            f2 = Nothing
+            fMainShadow.Activate()
         End If
 
     End Sub

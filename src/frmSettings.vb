@@ -45,9 +45,9 @@ Public Class frmSettings
             cboAlarm.Items.Add(wavfile.Name.Substring(0, wavfile.Name.Length - 4))
         Next
 
-        ckbKeepTop.Checked = CBool(IIf(bKeepTop = True, True, False))
-        ckbClickSound.Checked = CBool(IIf(bClickSound = True, True, False))
-        ckbStartup.Checked = CBool(IIf(bStartup = True, True, False))
+        ckbKeepTop.Checked = bKeepTop
+        ckbClickSound.Checked = bClickSound
+        ckbStartup.Checked = bStartup
         ' This fires cboServer_SelectedIndexChanged, which fills SeverIP. Without it SeverIP is
         ' empty until the user picks a server.
         cboServer.SelectedIndex = 0
