@@ -182,7 +182,7 @@ End Class
 
 Public Class classSync
     Public Sub Connect(ByVal IP As String, ByVal txt As TextBox)
-        Dim response As String, nRecv As Integer, ByteSend() As Byte, stm As NetworkStream
+        Dim response As String, nRecv As Integer, ByteRecv() As Byte, stm As NetworkStream
         Dim tcp As New TcpClient
         Try
             tcp.Connect(IP, 13)
@@ -199,14 +199,14 @@ Public Class classSync
             Exit Sub
         End Try
         nRecv = tcp.ReceiveBufferSize
-        ReDim ByteSend(nRecv)
+        ReDim ByteRecv(nRecv)
         Dim nRead As Integer
         Try
-            nRead = stm.Read(ByteSend, 0, nRecv)
+            nRead = stm.Read(ByteRecv, 0, nRecv)
         Catch Ex As IOException
             nRead = 0
         End Try
-        response = Encoding.ASCII.GetString(ByteSend, 0, nRead)
+        response = Encoding.ASCII.GetString(ByteRecv, 0, nRead)
         Dim NTPCode As String = ""
         If response.Trim.Length > 29 Then
             NTPCode = response.Trim.Substring(29, 1)

@@ -62,7 +62,7 @@ Public Class frmAbout
              + "Build Version " + Application.ProductVersion.ToString())
     End Sub
 
-    Private Sub lnkURL_LinkClicked_1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkURL.LinkClicked
+    Private Sub lnkURL_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkURL.LinkClicked
         OpenLink("http://www.clockworx.example")
     End Sub
 

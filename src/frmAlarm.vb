@@ -129,17 +129,17 @@ Partial Public Class frmAlarm
         If qIndex >= 0 Then lblAlarm.Text = CType("Alarm " & (qIndex + 1) & IIf(Alarm.bSetTime(qIndex), " ON", " OFF"), String)
     End Sub
 
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseMove, _
+    Private Sub Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseMove, _
                                    lblHeader.MouseMove
         MOVEFORM.Move(Me, e)
     End Sub
 
-    Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseUp, _
+    Private Sub Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseUp, _
                                     lblHeader.MouseUp
         MOVEFORM.UP(Me)
     End Sub
 
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseDown, _
+    Private Sub Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseDown, _
                                    lblHeader.MouseDown
         MOVEFORM.Down(Me, e)
     End Sub

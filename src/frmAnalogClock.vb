@@ -7,7 +7,7 @@ Public Class frmAnalogClock
     Dim TempImg As Bitmap = New Bitmap(200, 200)
     Dim g As Graphics = Graphics.FromImage(TempImg)
 
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAnalogClock_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If OSMajorVersion < 5 Then
             Dim p As String = dPath & "bg98AnalogClock.jpg"
             FileExists(p)

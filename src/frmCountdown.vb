@@ -164,10 +164,10 @@ Public Class frmCountdown
         ' Clock becomes Both and Non becomes Countdown, which also shows the main form. Any other
         ' mode is left unchanged.
         If Diff <= 0 Then
-            If AlarmMode = M.Clock Then
-                AlarmMode = M.Both
-            ElseIf AlarmMode = M.Non Then
-                AlarmMode = M.Countdown
+            If AlarmMode = AlarmModes.Clock Then
+                AlarmMode = AlarmModes.Both
+            ElseIf AlarmMode = AlarmModes.Non Then
+                AlarmMode = AlarmModes.Countdown
                 fMain.ShowForm()
             End If
 

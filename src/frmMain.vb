@@ -531,7 +531,7 @@ Public Class frmMain
             Next
         End If
         'play alarm sound
-        If AlarmMode <> M.Non Then SOUNDS.Alarm(SelWavFile)
+        If AlarmMode <> AlarmModes.Non Then SOUNDS.Alarm(SelWavFile)
 
     End Sub
 #End Region
@@ -545,10 +545,10 @@ Public Class frmMain
         ' Past and missed alarms only show a pop-up. They do not start the sound or bring the
         ' clock forward.
         If Prompt <> aPast AndAlso Prompt <> aMissed Then
-            If AlarmMode = M.Countdown Then
-                AlarmMode = M.Both
-            ElseIf AlarmMode = M.Non Then
-                AlarmMode = M.Clock
+            If AlarmMode = AlarmModes.Countdown Then
+                AlarmMode = AlarmModes.Both
+            ElseIf AlarmMode = AlarmModes.Non Then
+                AlarmMode = AlarmModes.Clock
             End If
             ShowForm()
         End If

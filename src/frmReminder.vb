@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Reminder window opened by an alarm (Tag "alarm") or by the countdown (Tag "countdown"). The
-''' alarm sound plays while AlarmMode is not M.Non, so closing the window clears its part.
+''' alarm sound plays while AlarmMode is not AlarmModes.Non, so closing the window clears its part.
 ''' </summary>
 Public Class frmReminder
 
@@ -14,11 +14,11 @@ Public Class frmReminder
 
     Private Sub frmReminder_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If CStr(Me.Tag) = "countdown" Then
-            AlarmMode = AlarmMode And Not M.Countdown
+            AlarmMode = AlarmMode And Not AlarmModes.Countdown
         Else
             ' Every alarm reminder counted ReminderCount up; the sound stops with the last one.
             Alarm.ReminderCount = CByte(Alarm.ReminderCount - 1)
-            If Alarm.ReminderCount = 0 Then AlarmMode = AlarmMode And Not M.Clock
+            If Alarm.ReminderCount = 0 Then AlarmMode = AlarmMode And Not AlarmModes.Clock
         End If
     End Sub
 

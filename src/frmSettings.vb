@@ -17,7 +17,7 @@ Public Class frmSettings
     ''' </summary>
     Private tempFont As Byte
     Private tempShowInTray As Boolean
-    Private SeverIP As String
+    Private ServerIP As String
 #End Region
 
     Public Sub New()
@@ -48,7 +48,7 @@ Public Class frmSettings
         ckbKeepTop.Checked = bKeepTop
         ckbClickSound.Checked = bClickSound
         ckbStartup.Checked = bStartup
-        ' This fires cboServer_SelectedIndexChanged, which fills SeverIP. Without it SeverIP is
+        ' This fires cboServer_SelectedIndexChanged, which fills ServerIP. Without it ServerIP is
         ' empty until the user picks a server.
         cboServer.SelectedIndex = 0
 
@@ -174,7 +174,7 @@ Public Class frmSettings
         ' One-shot timer. The 500 ms delay lets the status text be drawn before Connect runs, and
         ' disabling the timer keeps Connect to one call per click.
         TimerSync.Enabled = False
-        SYNC.Connect(SeverIP, txtStatus)
+        SYNC.Connect(ServerIP, txtStatus)
     End Sub
 
     Private Sub btnSync_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSync.Click
@@ -188,32 +188,32 @@ Public Class frmSettings
         ' These indexes must follow the order of cboServer's items in the designer, 0 to 11.
         Select Case cboServer.SelectedIndex
             Case 0
-                SeverIP = ("192.43.244.18")
+                ServerIP = ("192.43.244.18")
             Case 1
-                SeverIP = ("128.138.140.44")
+                ServerIP = ("128.138.140.44")
             Case 2
-                SeverIP = ("132.163.4.101")
+                ServerIP = ("132.163.4.101")
             Case 3
-                SeverIP = ("132.163.4.102")
+                ServerIP = ("132.163.4.102")
             Case 4
-                SeverIP = ("132.163.4.103")
+                ServerIP = ("132.163.4.103")
             Case 5
-                SeverIP = ("131.107.1.10")
+                ServerIP = ("131.107.1.10")
             Case 6
-                SeverIP = ("66.243.43.21") 'nist1.datum.com
+                ServerIP = ("66.243.43.21") 'nist1.datum.com
             Case 7
-                SeverIP = ("216.200.93.8") 'nist1-dc.glassey.com
+                ServerIP = ("216.200.93.8") 'nist1-dc.glassey.com
             Case 8
-                SeverIP = ("208.184.49.9") 'nist1-ny.glassey.com
+                ServerIP = ("208.184.49.9") 'nist1-ny.glassey.com
             Case 9
-                SeverIP = ("207.126.98.204") 'nist1-sj.glassey.com
+                ServerIP = ("207.126.98.204") 'nist1-sj.glassey.com
             Case 10
-                SeverIP = ("207.200.81.113") 'nist1.aol-ca.truetime.com
+                ServerIP = ("207.200.81.113") 'nist1.aol-ca.truetime.com
             Case 11
-                SeverIP = ("64.236.96.53") 'nist1.aol-va.truetime.com
+                ServerIP = ("64.236.96.53") 'nist1.aol-va.truetime.com
         End Select
         ' A "TimeServer" value under the settings key points the sync at a server of the user's choosing.
-        SeverIP = CStr(Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro").GetValue("TimeServer", SeverIP))
+        ServerIP = CStr(Registry.CurrentUser.OpenSubKey("Software\TelneNix\aClockPro").GetValue("TimeServer", ServerIP))
 
     End Sub
 

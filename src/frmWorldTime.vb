@@ -121,35 +121,34 @@ Friend Class frmWorldTime
 
 	Public Sub ImportDST(ByVal Index As Byte)
 
-		Dim xyz As String = WC.Data(Index).Substring(WC.Data(Index).IndexOf("|") + 1, 2) & ".dst"
+		Dim dstFile As String = WC.Data(Index).Substring(WC.Data(Index).IndexOf("|") + 1, 2) & ".dst"
 
-        FileExists(AppPath & "\timezone\dst\" & xyz)
+        FileExists(AppPath & "\timezone\dst\" & dstFile)
 		
-        Dim sr As New IO.StreamReader(AppPath & "\timezone\dst\" & xyz)
-        Dim temp = sr.ReadToEnd
+        Dim sr As New IO.StreamReader(AppPath & "\timezone\dst\" & dstFile)
         ' Splits on the first character of vbNewLine. Each later line therefore starts with a line
         ' feed, which ends up only in field 0 of the fourth line, and that field is ignored.
-        Dim temp2 As String() = temp.Split(vbNewLine)
+        Dim lines As String() = sr.ReadToEnd.Split(vbNewLine)
 		
-        Dim temp3 As String() = temp2(3).Split("/")
+        Dim fields As String() = lines(3).Split("/")
 
 		sr.close()
 
 		' Fields 1-5 are the start rule, 6-10 the end rule, and 11 says whether rule times are
 		' "local" or "gmt".
-		DST.StartMonth(Index) = temp3(1)
-		DST.StartDay(Index) = temp3(2)
-		DST.StartFlag(Index) = temp3(3)
-		DST.StartWeekDay(Index) = temp3(4)
-		DST.StartHour(Index) = temp3(5)
+		DST.StartMonth(Index) = fields(1)
+		DST.StartDay(Index) = fields(2)
+		DST.StartFlag(Index) = fields(3)
+		DST.StartWeekDay(Index) = fields(4)
+		DST.StartHour(Index) = fields(5)
 
-		DST.EndMonth(Index) = temp3(6)
-		DST.EndDay(Index) = temp3(7)
-		DST.EndFlag(Index) = temp3(8)
-		DST.EndWeekDay(Index) = temp3(9)
-		DST.EndHour(Index) = temp3(10)
+		DST.EndMonth(Index) = fields(6)
+		DST.EndDay(Index) = fields(7)
+		DST.EndFlag(Index) = fields(8)
+		DST.EndWeekDay(Index) = fields(9)
+		DST.EndHour(Index) = fields(10)
 
-		DST.Flag(Index) = temp3(11)
+		DST.Flag(Index) = fields(11)
 	End Sub
 
 	Private Function DaylightTime(ByVal i As Short, ByVal SMonth As Byte, ByVal SDay As Byte, ByVal SFlag As String, ByVal SWeekday As Byte, ByVal SHour As Byte, ByVal EMonth As Byte, ByVal EDay As Byte, ByVal EFlag As String, ByVal EWeekday As Byte, ByVal EHour As Byte, ByVal Flag As String) As Date
@@ -266,7 +265,7 @@ Friend Class frmWorldTime
 				Next
 		End Select
 	End Function
-    Private Sub ShowHeadText(ByVal [boo] As Boolean, ByVal index As Byte, ByVal Diff As Short)
+    Private Sub ShowHeadText(ByVal bDST As Boolean, ByVal index As Byte, ByVal Diff As Short)
 
         Dim lbl As Label
         Select Case index
@@ -281,23 +280,23 @@ Friend Class frmWorldTime
         End Select
 
         ' Under daylight saving, the shown gap grows by one hour.
-        If [boo] = True Then Diff += 60
+        If bDST = True Then Diff += 60
         ' Integer division truncates toward zero. For -30 minutes, d is 0 and the text reads
         ' "-0:30 hr".
         Dim d As Byte = Math.Abs(Diff \ 60)
 
-        lbl.Text = WC.Data(index).Substring(0, WC.Data(index).IndexOf(",")) & ", " & IIf(Diff >= 0, "+" & d, "-" & d) & ":" & Math.Abs(Diff Mod 60).ToString("0#") & IIf(d > 1, " hrs", " hr") & IIf([boo] = True, ", DST", "")
+        lbl.Text = WC.Data(index).Substring(0, WC.Data(index).IndexOf(",")) & ", " & IIf(Diff >= 0, "+" & d, "-" & d) & ":" & Math.Abs(Diff Mod 60).ToString("0#") & IIf(d > 1, " hrs", " hr") & IIf(bDST = True, ", DST", "")
 
     End Sub
-    Private Sub Form1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseMove, lblHeader.MouseMove
+    Private Sub Form_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseMove, lblHeader.MouseMove
         MOVEFORM.Move(Me, e)
     End Sub
 
-    Private Sub Form1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseUp, lblHeader.MouseUp
+    Private Sub Form_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseUp, lblHeader.MouseUp
         MOVEFORM.Up(Me)
     End Sub
 
-    Private Sub Form1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseDown, lblHeader.MouseDown
+    Private Sub Form_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PanelMain.MouseDown, lblHeader.MouseDown
         MOVEFORM.Down(Me, e)
     End Sub
     Private Sub btnselect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSelect.Click

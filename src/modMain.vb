@@ -73,7 +73,7 @@ Module modMain
 		Dim Max As Byte
 	End Structure
 	Public Alarm As StructureAlarm
-	Public Enum M As Byte
+	Public Enum AlarmModes As Byte
 		Non = 0
 		Countdown = 1
 		Clock = 2
@@ -82,7 +82,7 @@ Module modMain
 		''' </summary>
 		Both = 3
 	End Enum
-	Public AlarmMode As M = M.Non
+	Public AlarmMode As AlarmModes = AlarmModes.Non
 	Public Enum Re As Byte
 		Everyday = 0
 		''' <summary>
@@ -100,8 +100,8 @@ Module modMain
 	End Enum
 #End Region
 #Region "World Clock variables"
-	Public WC As StructureWorldClcok
-	Public Structure StructureWorldClcok
+	Public WC As StructureWorldClock
+	Public Structure StructureWorldClock
 		Dim Country() As Byte
 		Dim CountryFile() As String
 		Dim City() As Short
@@ -219,8 +219,8 @@ Module modMain
 	''' Only 0 to 4 are handled; any other value leaves DigitNums as it was. Each array's index is
 	''' the digit it draws.
 	''' </summary>
-	Public Sub SelectFont(ByVal int As Byte)
-		Select Case int
+	Public Sub SelectFont(ByVal fontIndex As Byte)
+		Select Case fontIndex
 			Case 0
 				DigitNums = New String() {AppPath & "/data25/Sdigit0.jpg", _
 				 AppPath & "/data25/Sdigit1.jpg", _

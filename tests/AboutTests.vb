@@ -32,7 +32,7 @@ Public Class AboutTests
         Dim a As frmAbout = OpenAbout()
         Run(Sub()
                 Fire(a, "supportemail_LinkClicked")
-                Fire(a, "lnkURL_LinkClicked_1")
+                Fire(a, "lnkURL_LinkClicked")
                 Fire(a, "btnBuy_Click")
                 Fire(a, "LinkReadMe_LinkClicked")
                 a.btnOK.PerformClick()

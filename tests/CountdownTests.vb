@@ -33,9 +33,9 @@ Public Class CountdownTests
         Dim r As frmReminder = WaitFor(Of frmReminder)()
         Assert.Equal("Total Time: 00:00:03", Run(Function() r.lblTime.Text))
         Assert.Equal("tea is ready", Run(Function() r.txtReminder.Text))
-        Assert.Equal(M.Countdown, AlarmMode)
+        Assert.Equal(AlarmModes.Countdown, AlarmMode)
         Run(Sub() r.Close())
-        Assert.Equal(M.Non, AlarmMode)
+        Assert.Equal(AlarmModes.Non, AlarmMode)
     End Sub
 
     <Fact>

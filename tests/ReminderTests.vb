@@ -23,13 +23,13 @@ Public Class ReminderTests
         Dim r As frmReminder = WaitFor(Of frmReminder)()
         Assert.Equal("Alarm 1", Run(Function() r.lblHeader.Text))
         Assert.Equal("water the plants", Run(Function() r.txtReminder.Text))
-        Assert.Equal(M.Clock, AlarmMode)
+        Assert.Equal(AlarmModes.Clock, AlarmMode)
         Assert.Contains("/wav/Sound01.wav", sound)
         ' A one-time alarm is disarmed once it has fired.
         Assert.False(Alarm.bSetTime(0))
         Assert.Equal("Done", Alarm.Status(0))
         Run(Sub() r.btnClose.PerformClick())
-        Assert.Equal(M.Non, AlarmMode)
+        Assert.Equal(AlarmModes.Non, AlarmMode)
     End Sub
 
     <Fact>
@@ -44,18 +44,18 @@ Public Class ReminderTests
                 Fire(fCountdown, "picBtnStart_Click")
                 Fire(fCountdown, "TimerCountdown_Tick")
             End Sub)
-        Assert.Equal(M.Both, AlarmMode)
+        Assert.Equal(AlarmModes.Both, AlarmMode)
         Dim reminders() As frmReminder = Run(Function() Application.OpenForms.OfType(Of frmReminder)().ToArray())
         Assert.Equal(3, reminders.Length)
         ' An alarm without a reminder text says so, centred.
         Assert.Equal("No Reminder", Run(Function() reminders.First(Function(f) CStr(f.Tag) = "alarm").txtReminder.Text))
         For Each r As frmReminder In reminders.Where(Function(f) CStr(f.Tag) = "alarm")
-            Assert.NotEqual(M.Non, AlarmMode And M.Clock)
+            Assert.NotEqual(AlarmModes.Non, AlarmMode And AlarmModes.Clock)
             Run(Sub() r.Close())
         Next
-        Assert.Equal(M.Countdown, AlarmMode)
+        Assert.Equal(AlarmModes.Countdown, AlarmMode)
         Run(Sub() reminders.Single(Function(f) CStr(f.Tag) = "countdown").Close())
-        Assert.Equal(M.Non, AlarmMode)
+        Assert.Equal(AlarmModes.Non, AlarmMode)
         Run(Sub() Fire(fCountdown, "picBtnClose_Click"))
     End Sub
 
