@@ -117,10 +117,7 @@ Public Class frmAlarmSettings
             Case 2
                 cboReDetails.Enabled = True
                 cboReDetails.Items.Clear()
-                cboReDetails.Items.Add("1st day")
-                cboReDetails.Items.Add("2nd day")
-                cboReDetails.Items.Add("3rd day")
-                For i As Byte = 4 To 31
+                For i As Byte = 1 To 31
                     cboReDetails.Items.Add(DayOrdinal(i))
                 Next
                 ' A stored day of 15 selects index 14, "15th day".
